@@ -1,0 +1,55 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents wrcce_m As System.Windows.Forms.TextBox
+    Friend WithEvents rec_child_sup_d As System.Windows.Forms.TextBox
+    Friend WithEvents addexp_d As System.Windows.Forms.TextBox
+    Friend WithEvents addexp_m As System.Windows.Forms.TextBox
+    Friend WithEvents health_ins_d As System.Windows.Forms.TextBox
+    Friend WithEvents health_ins_m As System.Windows.Forms.TextBox
+    Friend WithEvents exmedex_d As System.Windows.Forms.TextBox
+    Friend WithEvents exmedex_m As System.Windows.Forms.TextBox
+    Friend WithEvents addcomments As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents comb_inc As System.Windows.Forms.TextBox
+    Friend WithEvents adj_comb_inc As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PreviewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn_mic_m As System.Windows.Forms.Button
+    Friend WithEvents btn_mic_d As System.Windows.Forms.Button
+    Friend WithEvents btn_mif_d As System.Windows.Forms.Button
+    Friend WithEvents btn_ecspc_m As System.Windows.Forms.Button
+    Friend WithEvents btn_ecspf_m As System.Windows.Forms.Button
+    Friend WithEvents btn_apc_m As System.Windows.Forms.Button
+    Friend WithEvents btn_apf_m As System.Windows.Forms.Button
+    Friend WithEvents rec_child_sup_m As System.Windows.Forms.TextBox
+    Friend WithEvents btn_aatcc_m As System.Windows.Forms.Button
+    Friend WithEvents btn_aatcf_m As System.Windows.Forms.Button
+    Friend WithEvents btn_wrccec_m As System.Windows.Forms.Button
+End Class
