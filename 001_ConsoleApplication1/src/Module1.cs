@@ -20,6 +20,7 @@ namespace ConsoleApplication1 {
         {
             ftp2 = new Chilkat.Ftp2();
             sw = File.AppendText(Environment.CurrentDirectory +"\\TestFile.txt");   
+            sw.AutoFlush = true;
         }
         public static Chilkat.Ftp2 ftp2
         {
