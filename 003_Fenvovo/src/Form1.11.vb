@@ -349,7 +349,7 @@ Partial Public Class Form1
   End Sub
 
   Private Sub SupportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupportToolStripMenuItem.Click
-    Process.Start("mailto:" + "support@helpdesk.example" + "?subject=" + "Question" + "&body=" + "Place Question here.")
+    LaunchNewBrowser("mailto:" + "support@helpdesk.example" + "?subject=" + "Question" + "&body=" + "Place Question here.")
 
   End Sub
 

@@ -122,7 +122,7 @@ Partial Public Class Form1
         End If
 
         ' Runs once, after md_legacy and every form's image are set, so it sees the new mode.
-        update()
+        Module1.update()
 
     End Sub
 
@@ -156,7 +156,7 @@ Partial Public Class Form1
             PictureBox3.Visible = False
             Label34.Visible = False
 
-            update()
+            Module1.update()
 
         Else ' change to Pre 2010 guideline calculation
             ' Here pre-Oct 2010 rules (md_legacy True) get the yellow images.
@@ -178,7 +178,7 @@ Partial Public Class Form1
 
             Label34.Text = "Caution You are Using the Pre-Oct 1, 2010 Guidelines"
 
-            update()
+            Module1.update()
         End If
 
     End Sub
@@ -211,7 +211,7 @@ Partial Public Class Form1
 
 
         ' The mailto link opens the user's default mail client through the shell.
-        System.Diagnostics.Process.Start("mailto:support@helpdesk.example?subject=Question&body=Place Question here.")
+        LaunchNewBrowser("mailto:support@helpdesk.example?subject=Question&body=Place Question here.")
 
 
     End Sub

@@ -7,7 +7,7 @@ Partial Public Class Form1
 
         If check4update() = True Then
             If updateready = True Then
-                If grabupdate Then
+                If get_grabupdate() Then
 
                     Try
                         If System.IO.File.Exists(sasifolder & "\landarex_update.exe") Then

@@ -1,12 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Public basic_ob, percent_inc_mom, percent_inc_dad, line5, line6_mom, line6_dad, line7_mom, line7_dad, line7a_dad, _
-    line7a_mom, wrcces_comb, emec_comb, aec_comb, cmedsup_comb, heal_comb, _
-    line12_a_mom, line12_a_dad, line12_b_mom, line12_b_dad, line12_c_mom, line12_c_dad, _
-    line12_d_mom, line12_d_dad, line12_e_mom, line12_e_dad, line12_f_mom, line12_f_dad, _
-    line12_g_mom, line12_g_dad, line12_h_mom, line12_h_dad, _
-    line13_a_mom, line13_a_dad, line14_a_mom, line14_a_dad As Double
+    Public basic_ob As Double
 
     ''' <summary>
     ''' Recalculates every output with the father's share as the payment owed. The mother's share is

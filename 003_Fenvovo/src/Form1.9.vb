@@ -241,7 +241,7 @@ Partial Public Class Form1
     If Len(Trim(childn6.Text)) > 0 Then
       kids = kids + 1
     End If
-    Call update() 'update calcs
+    Call Module1.update() 'update calcs
   End Sub
   Public Sub mnunew()
 

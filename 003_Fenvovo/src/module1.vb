@@ -138,7 +138,7 @@ Module Module1
                     MsgBox(message, style, title)
 
                 If response = MsgBoxResult.Yes Then
-                    Dim thePrompting As New frmTrial() 'prompt user for new license key
+                    Dim thePrompting As New frmActivate() 'prompt user for new license key
                     thePrompting.LFile1 = LFile1
                     Splash.Close()
                     thePrompting.ShowDialog()
@@ -1424,12 +1424,12 @@ errorhandler:
         If IsDate(server_expiration) Then
             If Not force Then
                 If Not (server_status = "unknown" Or server_expiration = #1/1/1801#) Then
-                    LFile1.SetVarDate(SKGETVARDATE.SKV_LFHardExpireDate, Month(server_expiration), Day(server_expiration), Year(server_expiration))
-                    LFile1.SetVarDate(SKGETVARDATE.SKV_LFSoftExpireDate, Month(server_expiration), Day(server_expiration), Year(server_expiration))
+                    LFile1.SetVarDate(SKGETVARDATE.SKV_LFHardExpireDate, Month(server_expiration), DateAndTime.Day(server_expiration), Year(server_expiration))
+                    LFile1.SetVarDate(SKGETVARDATE.SKV_LFSoftExpireDate, Month(server_expiration), DateAndTime.Day(server_expiration), Year(server_expiration))
                 End If
             Else
-                LFile1.SetVarDate(SKGETVARDATE.SKV_LFHardExpireDate, Month(server_expiration), Day(server_expiration), Year(server_expiration))
-                LFile1.SetVarDate(SKGETVARDATE.SKV_LFSoftExpireDate, Month(server_expiration), Day(server_expiration), Year(server_expiration))
+                LFile1.SetVarDate(SKGETVARDATE.SKV_LFHardExpireDate, Month(server_expiration), DateAndTime.Day(server_expiration), Year(server_expiration))
+                LFile1.SetVarDate(SKGETVARDATE.SKV_LFSoftExpireDate, Month(server_expiration), DateAndTime.Day(server_expiration), Year(server_expiration))
             End If
 
 
@@ -1917,8 +1917,8 @@ myerror:
 
 
             server_cust_email = test.Email
-            LFile1.SetVarDate(SKGETVARDATE.SKV_LFHardExpireDate, Month(server_expiration), Day(server_expiration), Year(server_expiration))
-            LFile1.SetVarDate(SKGETVARDATE.SKV_LFSoftExpireDate, Month(server_expiration), Day(server_expiration), Year(server_expiration))
+            LFile1.SetVarDate(SKGETVARDATE.SKV_LFHardExpireDate, Month(server_expiration), DateAndTime.Day(server_expiration), Year(server_expiration))
+            LFile1.SetVarDate(SKGETVARDATE.SKV_LFSoftExpireDate, Month(server_expiration), DateAndTime.Day(server_expiration), Year(server_expiration))
 
 
         Catch
