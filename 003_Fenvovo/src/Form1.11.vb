@@ -46,7 +46,7 @@ Partial Public Class Form1
 
     componentref = Me.AxgtPDFDocumentX1.GetFormFieldByName("Text9") '8
 
-    componentref.FieldValue = defendant_city & "  " & P_state_text & "  " & defendant_zip
+    componentref.FieldValue = defendant_city & "  " & d_state_text & "  " & defendant_zip
 
     If Me.wife_cli.Checked = True Then
       componentref = Me.AxgtPDFDocumentX1.GetFormFieldByName("Text10") '9
@@ -243,7 +243,7 @@ Partial Public Class Form1
 
     componentref = Me.AxgtPDFDocumentX1.GetFormFieldByName("Defendant Address 2") '8
 
-    componentref.FieldValue = defendant_city & "  " & P_state_text & "  " & defendant_zip
+    componentref.FieldValue = defendant_city & "  " & d_state_text & "  " & defendant_zip
 
     If Me.wife_cli.Checked = True Then
       componentref = Me.AxgtPDFDocumentX1.GetFormFieldByName("Text9") '9

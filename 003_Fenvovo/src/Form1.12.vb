@@ -242,7 +242,7 @@ Partial Public Class Form1
         lblShowText.Visible = False
 
         ' Custody is matched on the exact combo text; any other choice leaves both fields alone.
-        If cbo_custody.Text = "Sole Mother" Then
+        If cbo_custody.Text = "Sole Mother" OrElse cbo_custody.Text = "Sole Parent 1- - - - - (Same Sex Parents)" Then
             ' Val reads only the leading number and gives 0 for empty or non-numeric text, so
             ' those never trigger. Range is open at both ends: 1249.99 triggers, 1250 and 0 do
             ' not. "1,500" reads as 1 because Val stops at the comma.
@@ -254,7 +254,7 @@ Partial Public Class Form1
             Else
             End If
 
-        ElseIf cbo_custody.Text = "Sole Father" Then
+        ElseIf cbo_custody.Text = "Sole Father" OrElse cbo_custody.Text = "Sole Parent 2- - - - - (Same Sex Parents)" Then
             If Val(adj_comb_inc.Text) > 0 And Val(adj_comb_inc.Text) < 1250 Then
                 lblShowText.Visible = True
                 rec_child_sup_m.Text = "0"

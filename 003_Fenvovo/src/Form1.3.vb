@@ -21,6 +21,7 @@ Partial Public Class Form1
         lasttype = False
 
         Nowdate.Text = Format(Now(), "MM/dd/yyyy")
+        If Len(fileinuse) > 0 Then fileinuse = core_retrieve(fileinuse) 'the case Sub main read before these defaults
         OpenFileDialog1.InitialDirectory = user_path
         SaveFileDialog1.InitialDirectory = user_path
 
@@ -454,7 +455,7 @@ Partial Public Class Form1
 
     End Sub
     Private Sub overnights_m_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles overnights_m.LostFocus
-        If cbo_custody.Text = "Shared" Then
+        If cbo_custody.Text = "Shared" OrElse cbo_custody.Text = "Shared (P1 & P2)- - -(Same Sex Parents)" Then
             If Val(overnights_m.Text) > 237 Then
                 overnights_m.Text = "237"
                 overnights_d.Text = "128"
@@ -467,7 +468,7 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub overnights_d_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles overnights_d.LostFocus
-        If cbo_custody.Text = "Shared" Then
+        If cbo_custody.Text = "Shared" OrElse cbo_custody.Text = "Shared (P1 & P2)- - -(Same Sex Parents)" Then
             If Val(overnights_d.Text) > 237 Then
                 overnights_d.Text = "237"
                 overnights_m.Text = "128"

@@ -254,7 +254,7 @@ Partial Public Class Form1
         overnights_d.Text = 365 - Val(overnights_m.Text)
         ' The box text is converted to Short here, so the value must be a whole number that fits a
         ' Short.
-        If cbo_custody.Text = "Shared" Then overnightx_d = overnights_d.Text
+        If cbo_custody.Text = "Shared" OrElse cbo_custody.Text = "Shared (P1 & P2)- - -(Same Sex Parents)" Then overnightx_d = overnights_d.Text
         ' countkids runs from both handlers, so a single edit runs it again from the other box's
         ' handler.
         countkids()
@@ -262,7 +262,7 @@ Partial Public Class Form1
 
     Private Sub overnights_d_TextChanged(sender As Object, e As EventArgs) Handles overnights_d.TextChanged
         overnights_m.Text = 365 - Val(overnights_d.Text)
-        If cbo_custody.Text = "Shared" Then overnightx_m = overnights_m.Text
+        If cbo_custody.Text = "Shared" OrElse cbo_custody.Text = "Shared (P1 & P2)- - -(Same Sex Parents)" Then overnightx_m = overnights_m.Text
         countkids()
     End Sub
     ''' <summary>

@@ -163,10 +163,10 @@ Partial Public Class Form1
             '12e
             cmedsup_comb = CLng(Val(cmedsup_m.Text) + Val(cmedsup_d.Text))
 
-            ' For sole mother custody with a combined adjusted income above 0 and below 1250, the
+            ' For sole mother (or parent 1) custody with a combined adjusted income above 0 and below 1250, the
             ' father's amount is replaced by a note marker. This happens after the amount has been
             ' computed.
-            If cbo_custody.Text = "Sole Mother" Then
+            If cbo_custody.Text = "Sole Mother" OrElse cbo_custody.Text = "Sole Parent 1- - - - - (Same Sex Parents)" Then
                 If Val(adj_comb_inc.Text) > 0 And Val(adj_comb_inc.Text) < 1250 Then
                     rec_child_sup_d.Text = "*See below"
                 Else
@@ -316,9 +316,9 @@ Partial Public Class Form1
             '12e
             cmedsup_comb = CLng(Val(cmedsup_m.Text) + Val(cmedsup_d.Text))
 
-            ' For sole father custody with a combined adjusted income above 0 and below 1250, the
+            ' For sole father (or parent 2) custody with a combined adjusted income above 0 and below 1250, the
             ' mother's amount is replaced by the note marker.
-            If cbo_custody.Text = "Sole Father" Then
+            If cbo_custody.Text = "Sole Father" OrElse cbo_custody.Text = "Sole Parent 2- - - - - (Same Sex Parents)" Then
                 If Val(adj_comb_inc.Text) > 0 And Val(adj_comb_inc.Text) < 1250 Then
                     rec_child_sup_m.Text = "*See below"
                 Else

@@ -179,7 +179,7 @@ Partial Public Class Form1
     ' new split.
     countkids()
     lblShowText.Visible = False
-    If cbo_custody.Text = "Sole Mother" Then
+    If cbo_custody.Text = "Sole Mother" OrElse cbo_custody.Text = "Sole Parent 1- - - - - (Same Sex Parents)" Then
       ' When the combined adjusted income is above 0 and below 1250, the other parent's support is
       ' forced to 0 and the notice is shown. A value of exactly 0 or 1250 is left to the normal
       ' calculation.
@@ -188,7 +188,7 @@ Partial Public Class Form1
         rec_child_sup_d.Text = "0"
         update_mom()
       End If
-    ElseIf cbo_custody.Text = "Sole Father" Then
+    ElseIf cbo_custody.Text = "Sole Father" OrElse cbo_custody.Text = "Sole Parent 2- - - - - (Same Sex Parents)" Then
       If Val(adj_comb_inc.Text) > 0 And Val(adj_comb_inc.Text) < 1250 Then
         lblShowText.Visible = True
         rec_child_sup_m.Text = "0"

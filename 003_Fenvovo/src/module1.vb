@@ -380,7 +380,7 @@ errorhandler:
 
             If income > 10000 Then
                 increase = income
-                increase = (increase - 10000 + 49.99) \ 50
+                increase = Int((increase - 10000 + 49.99) / 50)
                 Select Case kids
                     Case 1
                         increase *= 2.5
@@ -1068,7 +1068,7 @@ errorhandler:
                 For xnode = 0 To xnodolist.Count - 1 'lower bound zero
                     tiredfoot.Add("Form1")
                     tiredfoot.Add(xnodolist(xnode).ChildNodes(0).InnerXml)
-                    tiredfoot.Add(xnodolist(xnode).ChildNodes(1).InnerXml)
+                    tiredfoot.Add(xnodolist(xnode).ChildNodes(1).InnerText)
                 Next xnode
 
                 headername = xfilename  'name of the current file
