@@ -104,7 +104,7 @@ Namespace AxPDFtoolkitX
         End Sub
 
         Public Sub LoadFromFile(ByVal name As String)
-            FileName = name.Replace("\"c, System.IO.Path.DirectorySeparatorChar)
+            FileName = HostPath(name)
             doc = PdfSharp.Pdf.IO.PdfReader.Open(FileName, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Modify)
         End Sub
 
@@ -121,7 +121,7 @@ Namespace AxPDFtoolkitX
         End Function
 
         Public Sub SaveToFile(ByVal name As String)
-            doc.Save(name.Replace("\"c, System.IO.Path.DirectorySeparatorChar))
+            doc.Save(HostPath(name))
         End Sub
 
         ' The handle a viewer binds to.
@@ -138,8 +138,7 @@ Namespace AxPDFtoolkitX
             UseFailsafeFonts()
             Dim font As New PdfSharp.Drawing.XFont(watermark.Font.Name, watermark.Font.Size,
                 If(watermark.Font.Bold, PdfSharp.Drawing.XFontStyleEx.Bold, PdfSharp.Drawing.XFontStyleEx.Regular))
-            Dim c As System.Drawing.Color = System.Drawing.ColorTranslator.FromOle(watermark.TextColor)
-            Dim brush As New PdfSharp.Drawing.XSolidBrush(PdfSharp.Drawing.XColor.FromArgb(c.R, c.G, c.B))
+            Dim brush As New PdfSharp.Drawing.XSolidBrush(ToXColor(watermark.TextColor))
             For Each page As PdfSharp.Pdf.PdfPage In doc.Pages
                 Using gfx As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page, PdfSharp.Drawing.XGraphicsPdfPageOptions.Append)
                     gfx.TranslateTransform(page.Width.Point / 2, page.Height.Point / 2)
@@ -147,12 +146,6 @@ Namespace AxPDFtoolkitX
                     gfx.DrawString(watermark.Text, font, brush, 0, 0, PdfSharp.Drawing.XStringFormats.Center)
                 End Using
             Next
-        End Sub
-
-        Private Shared Sub UseFailsafeFonts()
-            If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then
-                PdfSharp.Fonts.GlobalFontSettings.FontResolver = New PdfSharp.Snippets.Font.FailsafeFontResolver()
-            End If
         End Sub
 
     End Class

@@ -120,23 +120,33 @@ Namespace AxPDF_In_The_Box
         End Sub
 
         Private Function CurrentFont() As PdfSharp.Drawing.XFont
-            If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then
-                PdfSharp.Fonts.GlobalFontSettings.FontResolver = New PdfSharp.Snippets.Font.FailsafeFontResolver()
-            End If
+            UseFailsafeFonts()
             Return New PdfSharp.Drawing.XFont(FontName, FontSize,
                 If(FontBold, PdfSharp.Drawing.XFontStyleEx.Bold, PdfSharp.Drawing.XFontStyleEx.Regular))
-        End Function
-
-        Private Shared Function ToXColor(ByVal oleColor As Integer) As PdfSharp.Drawing.XColor
-            Dim c As System.Drawing.Color = System.Drawing.ColorTranslator.FromOle(oleColor)
-            Return PdfSharp.Drawing.XColor.FromArgb(c.R, c.G, c.B)
-        End Function
-
-        ' The callers build Windows paths ("folder\file.pdf").
-        Private Shared Function HostPath(ByVal name As String) As String
-            Return name.Replace("\"c, System.IO.Path.DirectorySeparatorChar)
         End Function
 
     End Class
 
 End Namespace
+
+' What both PDF stand-ins (this file and PDFtoolkitX.vb) need from PDFsharp and the host.
+Friend Module PdfSharpHost
+
+    ' PDFsharp finds no system fonts by itself here: use its failsafe resolver unless one is set.
+    Friend Sub UseFailsafeFonts()
+        If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then
+            PdfSharp.Fonts.GlobalFontSettings.FontResolver = New PdfSharp.Snippets.Font.FailsafeFontResolver()
+        End If
+    End Sub
+
+    Friend Function ToXColor(ByVal oleColor As Integer) As PdfSharp.Drawing.XColor
+        Dim c As System.Drawing.Color = System.Drawing.ColorTranslator.FromOle(oleColor)
+        Return PdfSharp.Drawing.XColor.FromArgb(c.R, c.G, c.B)
+    End Function
+
+    ' The callers build Windows paths ("folder\file.pdf").
+    Friend Function HostPath(ByVal name As String) As String
+        Return name.Replace("\"c, System.IO.Path.DirectorySeparatorChar)
+    End Function
+
+End Module

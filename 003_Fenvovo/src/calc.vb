@@ -46,7 +46,6 @@ Public Class calc
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        convert()
         ' Like the other writers of Form1's amount fields: set the text, recalculate, refocus.
         If Not freeCalc AndAlso Form1.fm1_control IsNot Nothing Then
             Form1.fm1_control.Text = TextBox2.Text
