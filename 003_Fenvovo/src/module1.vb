@@ -981,6 +981,7 @@ errorhandler:
                 If Not xdoc.GetElementsByTagName("p_state_cli").Count = 0 Then
                     xnodolist = xdoc.GetElementsByTagName("p_state_cli")
                     Form1.p_state_cli = xnodolist.Item(0).InnerText
+                    Form1.P_state_text = Form2.p_state.Items(Form1.p_state_cli)
                 End If
 
                 If Not xdoc.GetElementsByTagName("defendant_city").Count = 0 Then
@@ -1007,6 +1008,7 @@ errorhandler:
                 If Not xdoc.GetElementsByTagName("d_state_cli").Count = 0 Then
                     xnodolist = xdoc.GetElementsByTagName("d_state_cli")
                     Form1.d_state_cli = xnodolist.Item(0).InnerText
+                    Form1.d_state_text = Form2.d_state.Items(Form1.d_state_cli)
                 End If
 
                 If Not xdoc.GetElementsByTagName("wife_cli").Count = 0 Then

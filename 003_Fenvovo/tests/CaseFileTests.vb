@@ -36,7 +36,7 @@ Public Class CaseFileTests
                 form.overnights_m.Text, form.overnights_d.Text, form.rec_child_sup_m.Text, form.rec_child_sup_d.Text}
     End Function
 
-    Private Shared Sub ThroughDialog(form As Fenvovo.Form1, item As ToolStripMenuItem, dialog As FileDialog, file As String)
+    Friend Shared Sub ThroughDialog(form As Fenvovo.Form1, item As ToolStripMenuItem, dialog As FileDialog, file As String)
         Using d As New Dialogs With {.OnDialog = Sub(f)
                                                     dialog.FileName = file
                                                     f.Close()

@@ -111,4 +111,21 @@ Public Class FinancialFormTests
         Assert.Equal({"TabPage2|1 Main St|MD|Arlington|VA|22201|Father|$300 since 2019",
                       "TabPage2|1 Main St|MD|Arlington|VA|22201|Father|$300 since 2019"}, shown)
     End Sub
+
+    <Fact>
+    Public Sub AReopenedCaseGivesTheFormsItsStates()
+        Dim form As Fenvovo.Form1 = ProgramFolder.NewForm1()
+        Dim file As String = Path.Combine(ProgramFolder.Folder, "states.cml")
+        EnterPartyDetails(form)
+        CaseFileTests.ThroughDialog(form, form.SaveAsToolStripMenuItem, form.SaveFileDialog1, file)
+        form.NewToolStripMenuItem.PerformClick()
+
+        ' Started again: only the case file holds the states now.
+        form = ProgramFolder.NewForm1()
+        CaseFileTests.ThroughDialog(form, form.OpenToolStripMenuItem, form.OpenFileDialog1, file)
+        Fenvovo.Module1.fileinuse = ""
+        Opened(Sub() form.Client9202ToolStripMenuItem.PerformClick())
+        Dim short9202 As Dictionary(Of String, String) = Fields("short_output.pdf")
+        Assert.Equal({"Baltimore  MD  21201", "Arlington  VA  22201"}, {short9202("Text6"), short9202("Text9")})
+    End Sub
 End Class
