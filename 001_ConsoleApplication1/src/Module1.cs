@@ -135,6 +135,7 @@ namespace ConsoleApplication1 {
                 num = ftp2.GetSizeByName("landarex_pkg.dat");
                 if (num < 0L)
                 {
+                    ftp2.Disconnect();
                     return false;
                 }
                 flag2 = ftp2.GetFile("landarex_pkg.dat", str + "\\landarex_pkg.dat");
@@ -325,6 +326,7 @@ namespace ConsoleApplication1 {
                 shortcut.IconLocation = Path + "\\landarex01.ico";
                 shortcut.Save();
                 shortcut = null;
+                result = true;
             }
             catch (Exception ex6)
             {

@@ -140,6 +140,9 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
         successAB = crypt.CkDecryptFile(encFilename, decFilename)
         If (successAB <> True) Then
             crypt.SaveLastError("cryptError2.txt")
+            RichTextBox1.Text = "Unexpected error file 2"
+            cleanup("XYZ")
+            Exit Function
         End If
         encFilename = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_pkg.dat"
         decFilename = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_pkg.zip"
@@ -237,6 +240,7 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
             success = ftp2.GetFile(LOCALFILE, REMOTEFILE)
             If (success <> True) Then
                 RichTextBox1.Text = ftp2.LastErrorText
+                ftp2.Disconnect()
                 Exit Sub
             End If
             ProgressBar1.Value = 0
@@ -247,6 +251,7 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
             success = ftp2.GetFile(LOCALFILE, REMOTEFILE)
             If (success <> True) Then
                 RichTextBox1.Text = ftp2.LastErrorText
+                ftp2.Disconnect()
                 Exit Sub
             End If
             ftp2.Disconnect()
@@ -370,6 +375,7 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
             sizeInBytes = ftp2.GetSizeByName("landarex_update.dat")
             If (sizeInBytes < 0) Then
                 MsgBox("No new updates for the grabupdate are posted")
+                ftp2.Disconnect()
                 Return False
             End If
             grabdoc = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\landarex_update.dat"

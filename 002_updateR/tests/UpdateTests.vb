@@ -51,6 +51,16 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
+    Public Sub CheckForUpdatesReportsAVersionFileThatDoesNotDecrypt()
+        File.WriteAllBytes(Path.Combine(ftp.Folder, "landarex_version.dat"), New Byte() {1, 2, 3, 4, 5})
+
+        form.Button3.PerformClick()
+
+        Assert.Equal("Unexpected error file 2", form.RichTextBox1.Text)
+        Assert.False(form.Button1.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub CheckForUpdatesShowsTheConnectErrorWhenTheServerIsDown()
         ftp.Dispose()
         Directory.CreateDirectory(ftp.Folder)

@@ -142,13 +142,13 @@ Partial Public Class Form1
     End Sub
 
     Private Sub overnights_m_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles overnights_m.Click
-        enter_fnotes(Me.ActiveControl)
         clear_fnotes()
+        enter_fnotes(Me.ActiveControl)
     End Sub
 
     Private Sub overnights_d_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles overnights_d.Click
-        enter_fnotes(Me.ActiveControl)
         clear_fnotes()
+        enter_fnotes(Me.ActiveControl)
     End Sub
     Private Sub wrcce_m_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles wrcce_m.Click
         clear_fnotes()
@@ -272,7 +272,7 @@ Partial Public Class Form1
         AxgtPDFDocumentX1.GetFormFieldByName("Text6").FieldValue = plaintiff_city & "  " & P_state_text & "  " & plaintiff_zip
         AxgtPDFDocumentX1.GetFormFieldByName("Text7").FieldValue = defendant.Text
         AxgtPDFDocumentX1.GetFormFieldByName("Text8").FieldValue = defendant_addr & "  " & defendant_apt
-        AxgtPDFDocumentX1.GetFormFieldByName("Text9").FieldValue = defendant_city & "  " & P_state_text & "  " & defendant_zip
+        AxgtPDFDocumentX1.GetFormFieldByName("Text9").FieldValue = defendant_city & "  " & d_state_text & "  " & defendant_zip
         If wife_cli.Checked Then
             AxgtPDFDocumentX1.GetFormFieldByName("Text10").FieldValue = plaintiff.Text
         End If

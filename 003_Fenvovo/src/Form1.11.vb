@@ -206,6 +206,7 @@ Partial Public Class Form1
 
     Catch ex As Exception
       MsgBox("Can't open file" & vbCrLf & ex.Message)
+      Exit Sub
     End Try
 
     Me.AxgtPDFDocumentX1.OpenAfterSave = False
@@ -425,6 +426,7 @@ Partial Public Class Form1
             Try
               System.IO.Directory.CreateDirectory(dirUrl)
             Catch ex As Exception
+              ftp2.Disconnect()
               GoTo err_
             End Try
           End If
@@ -438,11 +440,13 @@ Partial Public Class Form1
           size = ftp2.GetSizeByName(file)
           If (size < 0) Then
             System.Windows.Forms.Cursor.Current = Cursors.Default
+            ftp2.Disconnect()
             GoTo err_
           End If
 
           tf1 = ftp2.GetFile(file, savefile)
           If (tf1 <> True) Then
+            ftp2.Disconnect()
             GoTo err_
           End If
 
@@ -508,6 +512,7 @@ Partial Public Class Form1
                   startInfo.WindowStyle = ProcessWindowStyle.Hidden
                   startInfo.CreateNoWindow = True
                   startInfo.Verb = "runas"
+                  startInfo.FileName = Module1.sasifolder & "\updateR.exe"
 
                   process3.EnableRaisingEvents = True
 
@@ -517,7 +522,7 @@ Partial Public Class Form1
 
                   Try
 
-                    Diagnostics.Process.Start(Module1.sasifolder & "\updateR.exe")
+                    process3.Start()
                   Catch ex As Exception
                     MsgBox("insufficient permissions to launch update" & vbCrLf & ex.Message)
                   End Try

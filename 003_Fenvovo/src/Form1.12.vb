@@ -121,6 +121,7 @@ Partial Public Class Form1
 
         End If
 
+        UsePreOct2010CalcToolStripMenuItem.Checked = md_legacy
         ' Runs once, after md_legacy and every form's image are set, so it sees the new mode.
         Module1.update()
 
@@ -245,8 +246,8 @@ Partial Public Class Form1
         If cbo_custody.Text = "Sole Mother" OrElse cbo_custody.Text = "Sole Parent 1- - - - - (Same Sex Parents)" Then
             ' Val reads only the leading number and gives 0 for empty or non-numeric text, so
             ' those never trigger. Range is open at both ends: 1249.99 triggers, 1250 and 0 do
-            ' not. "1,500" reads as 1 because Val stops at the comma.
-            If Val(adj_comb_inc.Text) > 0 And Val(adj_comb_inc.Text) < 1250 Then
+            ' not. Commas are dropped first, so "1,500" reads as 1500.
+            If Val(Replace(adj_comb_inc.Text, ",", "")) > 0 And Val(Replace(adj_comb_inc.Text, ",", "")) < 1250 Then
                 lblShowText.Visible = True
                 ' Outside the range nothing is restored, so a "0" set earlier stays until changed
                 ' by hand.
@@ -255,7 +256,7 @@ Partial Public Class Form1
             End If
 
         ElseIf cbo_custody.Text = "Sole Father" OrElse cbo_custody.Text = "Sole Parent 2- - - - - (Same Sex Parents)" Then
-            If Val(adj_comb_inc.Text) > 0 And Val(adj_comb_inc.Text) < 1250 Then
+            If Val(Replace(adj_comb_inc.Text, ",", "")) > 0 And Val(Replace(adj_comb_inc.Text, ",", "")) < 1250 Then
                 lblShowText.Visible = True
                 rec_child_sup_m.Text = "0"
             Else

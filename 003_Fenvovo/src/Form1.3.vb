@@ -63,6 +63,7 @@ Partial Public Class Form1
             Try
                 System.IO.Directory.CreateDirectory(dirtoinstalln)
             Catch ex As Exception
+                MsgBox("There is a permission issue with your computer, please contact your system administrator to create new directory")
                 Exit Sub
             End Try
         End If
@@ -256,12 +257,12 @@ Partial Public Class Form1
         enter_fnotes(Me.ActiveControl)
     End Sub
     Private Sub overnights_m_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles overnights_m.Enter
-        enter_fnotes(Me.ActiveControl)
         clear_fnotes()
+        enter_fnotes(Me.ActiveControl)
     End Sub
     Private Sub overnights_d_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles overnights_d.Enter
-        enter_fnotes(Me.ActiveControl)
         clear_fnotes()
+        enter_fnotes(Me.ActiveControl)
 
     End Sub
     Private Sub wrcce_m_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles wrcce_m.Enter

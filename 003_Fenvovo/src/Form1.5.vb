@@ -162,28 +162,28 @@ Partial Public Class Form1
                     AxPdfBox1.BrushColor = RGB(0, 0, 0) 'sets color brush to black
 
 
-                    If cd1(2) > cd1(4) Then
+                    If CInt(cd1(2)) > CInt(cd1(4)) Then
                         xr1 = CInt(cd1(4))
                         xr2 = CInt(cd1(2))
                     End If
-                    If cd1(2) < cd1(4) Then
+                    If CInt(cd1(2)) < CInt(cd1(4)) Then
                         xr1 = CInt(cd1(2))
                         xr2 = CInt(cd1(4))
                     End If
-                    If cd1(2) = cd1(4) Then
+                    If CInt(cd1(2)) = CInt(cd1(4)) Then
                         xr1 = CInt(cd1(2))
                         xr2 = CInt(cd1(4))
                     End If
 
-                    If cd1(3) > cd1(5) Then
+                    If CInt(cd1(3)) > CInt(cd1(5)) Then
                         yr1 = CInt(cd1(5))
                         yr2 = CInt(cd1(3))
                     End If
-                    If cd1(3) < cd1(5) Then
+                    If CInt(cd1(3)) < CInt(cd1(5)) Then
                         yr1 = CInt(cd1(3))
                         yr2 = CInt(cd1(5))
                     End If
-                    If cd1(3) = cd1(5) Then
+                    If CInt(cd1(3)) = CInt(cd1(5)) Then
                         yr1 = CInt(cd1(3))
                         yr2 = CInt(cd1(5))
                     End If

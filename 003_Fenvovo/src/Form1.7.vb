@@ -228,8 +228,9 @@ Partial Public Class Form1
         basic_ob = lookup(Val(adj_comb_inc.Text), Val(kids))
 
         ' A lookup result of 0 skips every step below, so the line fields keep the zeros set
-        ' above.
+        ' above and the payment boxes are cleared.
         If basic_ob = 0 Then
+            rec_child_sup_d.Text = 0 : rec_child_sup_m.Text = 0
         Else
 
             ' Example: a basic obligation of 1000 becomes 1500.

@@ -110,9 +110,11 @@ Partial Public Class Form1
             percent_inc_dad = 0
         End If
 
-        ' A zero from lookup ends the update before any payment or combined figure is written.
+        ' A zero from lookup clears the payment boxes and ends the update before any other figure is
+        ' written.
         basic_ob = lookup(CInt(Val(adj_comb_inc.Text)), CInt(Val(kids)))
         If basic_ob = 0 Then
+            rec_child_sup_m.Text = "" : rec_child_sup_d.Text = ""
             Exit Sub
         Else
 
@@ -267,6 +269,7 @@ Partial Public Class Form1
 
         basic_ob = lookup(CInt(Val(adj_comb_inc.Text)), CInt(Val(kids)))
         If basic_ob = 0 Then
+            rec_child_sup_m.Text = "" : rec_child_sup_d.Text = ""
             Exit Sub
         Else
             Dim combined_other_I_e, combined_other_I_e_dad, combined_other_I_e_mom As Double

@@ -21,9 +21,9 @@ Partial Public Class Form1
       Else
         overnights_m.Text = 237
         overnights_d.Text = 128
-        overnights_m.ReadOnly = False
-        overnights_d.ReadOnly = False
       End If
+      overnights_m.ReadOnly = False
+      overnights_d.ReadOnly = False
 
 
     ElseIf cbo_custody.Text = "Shared" And lasttype = True Then
@@ -107,9 +107,9 @@ Partial Public Class Form1
       Else
         overnights_m.Text = 237
         overnights_d.Text = 128
-        overnights_m.ReadOnly = False
-        overnights_d.ReadOnly = False
       End If
+      overnights_m.ReadOnly = False
+      overnights_d.ReadOnly = False
 
 
     ElseIf cbo_custody.Text = "Shared (P1 & P2)- - -(Same Sex Parents)" And lasttype = True Then
@@ -200,13 +200,14 @@ Partial Public Class Form1
 
   Private Sub alimony_award_m_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles alimony_award_m.TextChanged
     ' Each alimony box writes the negation of the other, so the pair always holds x and -x. For
-    ' example, 800 in one box gives -800 in the other. Each write also raises the other box's
-    ' handler. Val treats text that is not a number as 0.
-    alimony_award_d.Text = -Val(alimony_award_m.Text)
+    ' example, 800 in one box gives -800 in the other. A box is written only when its value differs,
+    ' so the box being typed in keeps its text ("8.", "-" or blank). Val treats text that is not a
+    ' number as 0.
+    If Val(alimony_award_d.Text) <> -Val(alimony_award_m.Text) Then alimony_award_d.Text = -Val(alimony_award_m.Text)
   End Sub
 
   Private Sub alimony_award_d_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles alimony_award_d.TextChanged
-    alimony_award_m.Text = -Val(alimony_award_d.Text)
+    If Val(alimony_award_m.Text) <> -Val(alimony_award_d.Text) Then alimony_award_m.Text = -Val(alimony_award_d.Text)
   End Sub
 
   Private Sub addcomments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addcomments.Click
@@ -325,7 +326,7 @@ Partial Public Class Form1
     AxgtPDFDocumentX1.GetFormFieldByName("Text6").FieldValue = plaintiff_city + "  " + P_state_text + "  " + plaintiff_zip
     AxgtPDFDocumentX1.GetFormFieldByName("Text7").FieldValue = defendant.Text
     AxgtPDFDocumentX1.GetFormFieldByName("Text8").FieldValue = defendant_addr + "  " + defendant_apt
-    AxgtPDFDocumentX1.GetFormFieldByName("Text9").FieldValue = defendant_city + "  " + P_state_text + "  " + defendant_zip
+    AxgtPDFDocumentX1.GetFormFieldByName("Text9").FieldValue = defendant_city + "  " + d_state_text + "  " + defendant_zip
 
     'item3 client
     If wife_cli.Checked = True Then
@@ -418,6 +419,7 @@ Partial Public Class Form1
         pTemp_Info.UseShellExecute = True          'Shell
         pTemp_Info.ErrorDialog = True
         pTemp_Info.Verb = "runas" 'this will launch admin, but ifshell=false it won't work.
+        pTemp_Info.FileName = sasifolder + "\updateR.exe"
         pTemp.EnableRaisingEvents = True
         AddHandler pTemp.Exited, AddressOf OnProcessExit
 
@@ -425,7 +427,7 @@ Partial Public Class Form1
         Try
           ' A failure to start the updater is shown to the user with the exception text and is not
           ' raised further.
-          Call Process.Start(sasifolder + "\updateR.exe")
+          pTemp.Start()
         Catch ex As Exception
           MsgBox("insufficient permissions to launch update" + vbNewLine + ex.Message)
         End Try

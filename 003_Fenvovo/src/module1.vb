@@ -100,7 +100,9 @@ Module Module1
         End With
 
         server_data()
+        On Error Resume Next ' a log that cannot be written must not end the program
         My.Computer.FileSystem.WriteAllText(sasifolder + "\logfile.txt", "checked server data" + vbCrLf, True)
+        On Error GoTo errorhandler
 
 
 
@@ -451,6 +453,7 @@ errorhandler:
             Try
                 Directory.CreateDirectory(nowfolder)
             Catch x As Exception
+                MsgBox("There is a permission issue with your computer, please contact your system administrator to create new directory")
                 Return
             End Try
         End If
@@ -459,9 +462,7 @@ errorhandler:
 
         If Len(Trim(xfilename)) > 0 Then Form1.SaveFileDialog1.FileName = xfilename 'set known name
 
-        Form1.SaveFileDialog1.ShowDialog()
-
-        If Len(Form1.SaveFileDialog1.FileName) > 0 Then
+        If Form1.SaveFileDialog1.ShowDialog() = DialogResult.OK And Len(Form1.SaveFileDialog1.FileName) > 0 Then
 
             coresave(Form1.SaveFileDialog1.FileName)
         Else
@@ -804,7 +805,7 @@ errorhandler:
 
     Function core_retrieve(ByVal xfilename As String) As String
 
-        Dim headername As String = "oops"   'default filename
+        Dim headername As String = ""   'default filename: none
         Try
             Form1.mnunew()      'get a new file
             If Path.GetExtension(xfilename) = ".cml" Then
@@ -1178,14 +1179,17 @@ errorhandler:
                 end_x = Val(wrksheet1.MDform(99))
 
                 If end_x > 300 Then
+                    FileClose(1)
                     Return headername
                 End If
 
                 If xtype2 > 300 Then
+                    FileClose(1)
                     Return headername
                 End If
 
                 If start_x > 300 Then
+                    FileClose(1)
                     Return headername
                 End If
 
@@ -1209,7 +1213,9 @@ errorhandler:
                 update()
             End If
         Catch ex As Exception
-
+            FileClose(1)
+            Form1.mnunew()
+            MsgBox("Could not open " & xfilename & vbCrLf & ex.Message)
         End Try
 
         Return headername
@@ -1688,6 +1694,7 @@ errorhandler:
 
             If test < 0 Then
                 MsgBox("No new updates for the Updater are posted")
+                ftp2.Disconnect()
                 Cursor.Current = Cursors.Default
                 getupdateR = False
                 Exit Function
@@ -1806,6 +1813,7 @@ myerror:
 
             If test < 0 Then
                 MsgBox("No new updates for the grabupdate are posted")
+                ftp2.Disconnect()
                 get_grabupdate = False
                 Exit Function
 

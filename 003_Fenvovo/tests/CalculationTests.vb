@@ -72,6 +72,11 @@ Public Class CalculationTests
             form.cbo_custody.SelectedIndex = 5
             Assert.Equal({"*See below", ""}, {form.rec_child_sup_m.Text, form.rec_child_sup_d.Text})
             Assert.True(form.lblShowText.Visible)
+            ' A combined income typed with a thousands separator is above the schedule's floor.
+            form.cbo_custody.SelectedIndex = 1
+            form.adj_comb_inc.Text = "1,500"
+            Assert.False(form.lblShowText.Visible)
+            Assert.NotEqual("0", form.rec_child_sup_d.Text)
         Finally
             Restore()
         End Try
@@ -119,9 +124,37 @@ Public Class CalculationTests
             form.cbo_custody.SelectedIndex = 3
             Type(form.overnights_m, "300")
             Assert.Equal({"237", "128"}, {form.overnights_m.Text, form.overnights_d.Text})
+            ' Sole, then File > New: shared again, and the overnights can be typed.
+            form.cbo_custody.SelectedIndex = 1
+            form.NewToolStripMenuItem.PerformClick()
+            Assert.False(form.overnights_m.ReadOnly Or form.overnights_d.ReadOnly)
         Finally
             Restore()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheOvernightsFieldsAreMarkedWhenEnteredOrClicked()
+        Dim form As Fenvovo.Form1 = Start(0)
+        form.overnights_m.Focus()
+        Assert.Equal(Drawing.Color.LightGray, form.overnights_m.BackColor)
+        form.overnights_d.Focus()
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.overnights_d, {EventArgs.Empty})
+        Assert.Equal({Drawing.Color.White, Drawing.Color.LightGray}, {form.overnights_m.BackColor, form.overnights_d.BackColor})
+    End Sub
+
+    <Fact>
+    Public Sub TheAlimonyPairTakesDecimalsSignsAndBlanks()
+        Dim form As Fenvovo.Form1 = Start(0)
+        Dim pair = Function() {form.alimony_award_m.Text, form.alimony_award_d.Text}
+        form.alimony_award_m.Text = "8."
+        Assert.Equal({"8.", "-8"}, pair())
+        form.alimony_award_m.Text = "8.5"
+        Assert.Equal({"8.5", "-8.5"}, pair())
+        form.alimony_award_d.Text = "-"
+        Assert.Equal({"0", "-"}, pair())
+        form.alimony_award_d.Text = ""
+        Assert.Equal({"0", ""}, pair())
     End Sub
 
     <Fact>

@@ -36,14 +36,17 @@ Public Class CaseFileTests
                 form.overnights_m.Text, form.overnights_d.Text, form.rec_child_sup_m.Text, form.rec_child_sup_d.Text}
     End Function
 
-    Friend Shared Sub ThroughDialog(form As Fenvovo.Form1, item As ToolStripMenuItem, dialog As FileDialog, file As String)
+    Friend Shared Function ThroughDialog(form As Fenvovo.Form1, item As ToolStripMenuItem, dialog As FileDialog, file As String) As List(Of String)
         Using d As New Dialogs With {.OnDialog = Sub(f)
-                                                    dialog.FileName = file
-                                                    f.Close()
+                                                    ' Types the name into the dialog's box and presses its Save or Open button.
+                                                    Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                                                    CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = file
+                                                    GetType(FileDialog).GetMethod("OnClickOpenSaveButton", flags).Invoke(dialog, {Nothing, EventArgs.Empty})
                                                 End Sub}
             item.PerformClick()
+            Return d.Messages
         End Using
-    End Sub
+    End Function
 
     <Fact>
     Public Sub ASavedCaseOpensAgainWithItsNotesAndComments()
@@ -89,6 +92,42 @@ Public Class CaseFileTests
             form.SaveToolStripMenuItem.PerformClick()
         End Using
         Assert.Contains("<casenum>CAL 1235</casenum>", IO.File.ReadAllText(file))
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsCancelledOrWithoutItsFolderWritesNothing()
+        Dim form As Fenvovo.Form1 = ProgramFolder.NewForm1()
+        Dim file As String = Path.Combine(ProgramFolder.Folder, "userfiles", "kept.cml")
+        form.casenum.Text = "CAL 1"
+        ThroughDialog(form, form.SaveAsToolStripMenuItem, form.SaveFileDialog1, file)
+        form.casenum.Text = "CAL 2"
+        Using d As New Dialogs
+            form.SaveAsToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Contains("<casenum>CAL 1</casenum>", IO.File.ReadAllText(file))
+
+        Dim userPath As String = Fenvovo.Module1.user_path
+        Dim blocker As String = Path.Combine(ProgramFolder.Folder, "blocker")
+        IO.File.WriteAllText(blocker, "")
+        Fenvovo.Module1.user_path = blocker & "\userfiles\"
+        Fenvovo.Module1.fileinuse = ""
+        Try
+            Using d As New Dialogs
+                form.SaveToolStripMenuItem.PerformClick()
+                Assert.Equal({"There is a permission issue with your computer, please contact your system administrator to create new directory"}, d.Messages)
+            End Using
+        Finally
+            Fenvovo.Module1.user_path = userPath
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ACaseThatCannotBeReadIsReportedAndNothingOfItStays()
+        Dim form As Fenvovo.Form1 = ProgramFolder.NewForm1()
+        Dim file As String = Path.Combine(ProgramFolder.Folder, "broken.cml")
+        IO.File.WriteAllText(file, "<?xml version=""1.0""?><Case><casenum>CAL 9</casenum></Case>")
+        Assert.StartsWith("Could not open " & file, Assert.Single(ThroughDialog(form, form.OpenToolStripMenuItem, form.OpenFileDialog1, file)))
+        Assert.Equal("", form.casenum.Text & Fenvovo.Module1.fileinuse)
     End Sub
 
     <Fact>

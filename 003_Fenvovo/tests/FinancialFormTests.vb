@@ -87,6 +87,21 @@ Public Class FinancialFormTests
     End Sub
 
     <Fact>
+    Public Sub AMissingLongFormIsReported()
+        Dim form As Fenvovo.Form1 = ProgramFolder.NewForm1()
+        Dim template As String = Path.Combine(ProgramFolder.Folder, "Long_Form_Financial_82.pdf")
+        File.Delete(template)
+        Try
+            Using d As New Dialogs
+                form.Client9203IncomeStatementToolStripMenuItem.PerformClick()
+                Assert.StartsWith("Can't open file", Assert.Single(d.Messages))
+            End Using
+        Finally
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Long_Form_Financial_82.pdf"), template)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PartyDetailsOkStoresThemAndReopeningShowsThem()
         Dim form As Fenvovo.Form1 = ProgramFolder.NewForm1()
         Assert.Equal("TabPage1", EnterPartyDetails(form))
