@@ -54,6 +54,21 @@ Public Class UpdateChainTests
     End Sub
 
     <Fact>
+    Public Sub TheUpdaterIsStartedAndItsEndIsReported()
+        ftp.Post("updateR.dat", File.ReadAllBytes(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "updateR.exe")), "UPDATE_DECRYPTION_KEY")
+
+        Using d As New Dialogs
+            form.ContentsToolStripMenuItem.PerformClick()
+            ' Here the updater ends at once: its libraries are not beside it.
+            Dim until As Date = Now.AddSeconds(30)
+            Do While d.Messages.Count = 0 And Now < until
+                Application.DoEvents() : Threading.Thread.Sleep(50)
+            Loop
+            Assert.Equal({"Your Windows firewall maybe preventing the updater from running. Contact your computer administrator"}, d.Messages)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MissingFilesOnTheServerAreReportedAndNothingIsFetched()
         Using d As New Dialogs
             form.ContentsToolStripMenuItem.PerformClick()
