@@ -426,7 +426,6 @@ Partial Public Class Form1
             Try
               System.IO.Directory.CreateDirectory(dirUrl)
             Catch ex As Exception
-              ftp2.Disconnect()
               GoTo err_
             End Try
           End If
@@ -440,13 +439,11 @@ Partial Public Class Form1
           size = ftp2.GetSizeByName(file)
           If (size < 0) Then
             System.Windows.Forms.Cursor.Current = Cursors.Default
-            ftp2.Disconnect()
             GoTo err_
           End If
 
           tf1 = ftp2.GetFile(file, savefile)
           If (tf1 <> True) Then
-            ftp2.Disconnect()
             GoTo err_
           End If
 
@@ -552,7 +549,7 @@ Partial Public Class Form1
 
     End If
 err_:
-
+    ftp2.Disconnect() ' every early exit ends here; harmless when not connected
   End Function
 
 End Class

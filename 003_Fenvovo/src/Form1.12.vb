@@ -241,13 +241,15 @@ Partial Public Class Form1
     Private Sub adj_comb_inc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles adj_comb_inc.TextChanged
         ' Hidden on every edit so it shows only while the income is still in range.
         lblShowText.Visible = False
+        ' Commas are dropped first, so "1,500" reads as 1500.
+        Dim income As Double = Val(Replace(adj_comb_inc.Text, ",", ""))
 
         ' Custody is matched on the exact combo text; any other choice leaves both fields alone.
         If cbo_custody.Text = "Sole Mother" OrElse cbo_custody.Text = "Sole Parent 1- - - - - (Same Sex Parents)" Then
             ' Val reads only the leading number and gives 0 for empty or non-numeric text, so
             ' those never trigger. Range is open at both ends: 1249.99 triggers, 1250 and 0 do
-            ' not. Commas are dropped first, so "1,500" reads as 1500.
-            If Val(Replace(adj_comb_inc.Text, ",", "")) > 0 And Val(Replace(adj_comb_inc.Text, ",", "")) < 1250 Then
+            ' not.
+            If income > 0 And income < 1250 Then
                 lblShowText.Visible = True
                 ' Outside the range nothing is restored, so a "0" set earlier stays until changed
                 ' by hand.
@@ -256,7 +258,7 @@ Partial Public Class Form1
             End If
 
         ElseIf cbo_custody.Text = "Sole Father" OrElse cbo_custody.Text = "Sole Parent 2- - - - - (Same Sex Parents)" Then
-            If Val(Replace(adj_comb_inc.Text, ",", "")) > 0 And Val(Replace(adj_comb_inc.Text, ",", "")) < 1250 Then
+            If income > 0 And income < 1250 Then
                 lblShowText.Visible = True
                 rec_child_sup_m.Text = "0"
             Else
