@@ -4,53 +4,34 @@ using Microsoft.VisualBasic.CompilerServices;
 using System;
 using System.Diagnostics;
 using System.IO;
-using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 using System.Threading;
 
 namespace ConsoleApplication1 {
     internal sealed class Module1 {
-        private static Chilkat.Ftp2 _ftp2;
-        
-        public static string myDocumentsPath;
+        public static Ftp2 ftp2;
 
         [DllImport("Shell32.dll", CharSet = CharSet.Ansi, SetLastError = true, ExactSpelling = true)]
         private static extern int SHChangeNotify(int wEventID, int uFlags, int dwItem1, int dwItem2);
         static Module1()
         {
-            ftp2 = new Chilkat.Ftp2();
+            ftp2 = new Ftp2();
             sw = File.AppendText(Environment.CurrentDirectory +"\\TestFile.txt");   
             sw.AutoFlush = true;
-        }
-        public static Chilkat.Ftp2 ftp2
-        {
-            get
-            {
-                return _ftp2;
-            }
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set
-            {
-                _ftp2 = value;
-            }
         }
         private static StreamWriter sw;
 
         [STAThread]
-        [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.NoOptimization)]
         public static void Main()
         {
-            string LANDAREXHome;
-            string SASIdir = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles);
-            LANDAREXHome = Path.Combine(SASIdir, "MyApplication");
             Console.WriteLine("Please wait....It is installing new updates.......");
             Console.SetOut(sw);
             Console.SetError(sw);
             Console.WriteLine();
             Console.Write(DateAndTime.Now + ":");
-            Thread a = new Thread(ThreadTask);
-            a.IsBackground = true;
-            a.Start();
+            Thread timeoutThread = new Thread(ThreadTask);
+            timeoutThread.IsBackground = true;
+            timeoutThread.Start();
             cleanup();
             if (get_grabupdate())
             {
@@ -76,7 +57,7 @@ namespace ConsoleApplication1 {
             {
                 Process process = processesByName[i];
                 process.CloseMainWindow();
-                process.WaitForExit(0x3e8);
+                process.WaitForExit(1000);
                 if (!process.HasExited)
                 {
                     process.Kill();
@@ -90,18 +71,17 @@ namespace ConsoleApplication1 {
 
         public static bool get_grabupdate()
         {
-            string str = Environment.CurrentDirectory; ;
-            long num;
-            bool flag = false;
+            string currentDirectory = Environment.CurrentDirectory;
+            long size;
             cleanup();
             Crypt2 crypt = new Crypt2();
-            bool flag2 = crypt.UnlockComponent("CRYPT_UNLOCK_CODE");
-            if (flag2 == false)
+            bool success = crypt.UnlockComponent("CRYPT_UNLOCK_CODE");
+            if (success == false)
             {
                 return false;
             }
-            flag2 = ftp2.UnlockComponent("FTP_UNLOCK_CODE");
-            if (flag2 == false)
+            success = ftp2.UnlockComponent("FTP_UNLOCK_CODE");
+            if (success == false)
             {
                 return false;
             }
@@ -121,25 +101,25 @@ namespace ConsoleApplication1 {
                 ftp2.HeartbeatMs = 100;
                 ftp2.Passive = true;
 
-                flag2 = ftp2.Connect();                
-                if (flag2 == false)
+                success = ftp2.Connect();                
+                if (success == false)
                 {
                     return false;
                 }
-                flag2 = ftp2.ChangeRemoteDir("\\");
-                if (flag2 == false)
-                {
-                    ftp2.Disconnect();
-                    return false;
-                }
-                num = ftp2.GetSizeByName("landarex_pkg.dat");
-                if (num < 0L)
+                success = ftp2.ChangeRemoteDir("\\");
+                if (success == false)
                 {
                     ftp2.Disconnect();
                     return false;
                 }
-                flag2 = ftp2.GetFile("landarex_pkg.dat", str + "\\landarex_pkg.dat");
-                if (flag2 == false)
+                size = ftp2.GetSizeByName("landarex_pkg.dat");
+                if (size < 0L)
+                {
+                    ftp2.Disconnect();
+                    return false;
+                }
+                success = ftp2.GetFile("landarex_pkg.dat", currentDirectory + "\\landarex_pkg.dat");
+                if (success == false)
                 {
                     ftp2.Disconnect();
                     return false;
@@ -148,8 +128,8 @@ namespace ConsoleApplication1 {
                 crypt.CryptAlgorithm = "aes";
                 crypt.KeyLength = 128;
                 crypt.SecretKey = crypt.GenerateSecretKey("AES_PASSPHRASE");
-                flag2 = crypt.CkDecryptFile("landarex_pkg.dat", "landarex_pkg.zip");
-                if (flag2 == false)
+                success = crypt.CkDecryptFile("landarex_pkg.dat", "landarex_pkg.zip");
+                if (success == false)
                 {
                     return false;
                 }
@@ -164,28 +144,25 @@ namespace ConsoleApplication1 {
 
         public static bool updater()
         {
-            string str;
             string currentDirectory;
 
             Process[] processesByName;
 
-            bool flag2;
-            bool flag = false;
+            bool success;
             currentDirectory = Environment.CurrentDirectory;
             Zip zip = new Zip();
 
-            flag2 = zip.UnlockComponent("ZIP_UNLOCK_CODE");
-            if (flag2 == false)
+            success = zip.UnlockComponent("ZIP_UNLOCK_CODE");
+            if (success == false)
             {
                 return false;
             }
 
-            string str2 = Process.GetCurrentProcess().MainModule.ModuleName;
             processesByName = Process.GetProcessesByName("Fenvovo");
             foreach (Process process in processesByName)
             {
                 process.CloseMainWindow();
-                process.WaitForExit(0x3e8);
+                process.WaitForExit(1000);
                 if (!process.HasExited)
                 {
                     process.Kill();
@@ -193,12 +170,11 @@ namespace ConsoleApplication1 {
                 process.Close();
             }
 
-            str2 = Process.GetCurrentProcess().MainModule.ModuleName;
             processesByName = Process.GetProcessesByName("Landarex-Calc");
             foreach (Process process2 in processesByName)
             {
                 process2.CloseMainWindow();
-                process2.WaitForExit(0x3e8);
+                process2.WaitForExit(1000);
                 if (!process2.HasExited)
                 {
                     process2.Kill();
@@ -209,14 +185,13 @@ namespace ConsoleApplication1 {
             if (File.Exists(currentDirectory + "\\landarex_pkg.zip"))
             {
 
-                flag2 = zip.OpenZip(currentDirectory + "\\landarex_pkg.zip");
-                if (flag2 == false)
+                success = zip.OpenZip(currentDirectory + "\\landarex_pkg.zip");
+                if (success == false)
                 {
                     return false;
                 }
-                str = "C:\\\\Program Files (x86)\\\\LANDAREX\\\\LANDAREX-CALC_PE\\\\";
-                flag2 = zip.ExtractInto(currentDirectory);
-                if (flag2 == false)
+                success = zip.ExtractInto(currentDirectory);
+                if (success == false)
                 {
                     return false;
                 }
@@ -227,36 +202,35 @@ namespace ConsoleApplication1 {
         }
         private static void cleanup()
         {
-            string a = Environment.CurrentDirectory;
-            if (File.Exists(a + "\\temp\\landarex_version.dat"))
+            string currentDirectory = Environment.CurrentDirectory;
+            if (File.Exists(currentDirectory + "\\temp\\landarex_version.dat"))
             {
-                File.Delete(a + "\\temp\\landarex_version.dat");
+                File.Delete(currentDirectory + "\\temp\\landarex_version.dat");
             }
-            if (File.Exists(a + "\\temp\\landarex_pkg.dat"))
+            if (File.Exists(currentDirectory + "\\temp\\landarex_pkg.dat"))
             {
-                File.Delete(a + "\\temp\\landarex_pkg.dat");
+                File.Delete(currentDirectory + "\\temp\\landarex_pkg.dat");
             }
-            if (File.Exists(a + "\\temp\\landarex_version.xml"))
+            if (File.Exists(currentDirectory + "\\temp\\landarex_version.xml"))
             {
-                File.Delete(a + "\\temp\\landarex_version.xml");
+                File.Delete(currentDirectory + "\\temp\\landarex_version.xml");
             }
-            if (File.Exists(a + "\\temp\\landarex_pkg.zip"))
+            if (File.Exists(currentDirectory + "\\temp\\landarex_pkg.zip"))
             {
-                File.Delete(a + "\\temp\\landarex_pkg.zip");
+                File.Delete(currentDirectory + "\\temp\\landarex_pkg.zip");
             }
-            if (File.Exists(a + "\\landarex_pkg.zip"))
+            if (File.Exists(currentDirectory + "\\landarex_pkg.zip"))
             {
-                File.Delete(a + "\\landarex_pkg.zip");
+                File.Delete(currentDirectory + "\\landarex_pkg.zip");
             }
-            if (File.Exists(a + "\\landarex_pkg.dat"))
+            if (File.Exists(currentDirectory + "\\landarex_pkg.dat"))
             {
-                File.Delete(a + "\\landarex_pkg.dat");
+                File.Delete(currentDirectory + "\\landarex_pkg.dat");
             }
         }
 
 
 
-        [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.NoOptimization)]
         private static void ThreadTask()
         {
             Thread.Sleep(400000);
@@ -270,12 +244,12 @@ namespace ConsoleApplication1 {
         public static bool CreateShortCutOnDesktop()
         {
             bool result = false;
-            string Path = Environment.CurrentDirectory;
+            string currentDirectory = Environment.CurrentDirectory;
             IWshRuntimeLibrary.WshShell shell = new IWshRuntimeLibrary.WshShell();
             try
             {
-                Object shDesktop = (Object)"Desktop";
-                string Desktop = Conversions.ToString(((IWshRuntimeLibrary.IWshShell3)shell).SpecialFolders.Item(ref shDesktop));
+                Object shDesktop = "Desktop";
+                string Desktop = Conversions.ToString(shell.SpecialFolders.Item(ref shDesktop));
                 Desktop = Strings.Mid(Desktop, 1, Desktop.IndexOf("\\", 3));
                 string[] directories = Directory.GetDirectories(Desktop);
                 foreach (string directory in directories)
@@ -296,46 +270,36 @@ namespace ConsoleApplication1 {
                             {
                                 File.Delete(desktopFolder+"\\Landarex 6.0.lnk");
                             }
-                            catch (Exception ex5)
+                            catch (Exception)
                             {
-                                ProjectData.SetProjectError(ex5);
-                                Exception ex = ex5;
-                                My.MyProject.Computer.FileSystem.WriteAllText(Path+"\\TestFile.txt", "Could not gain access to folder\r\n", true);
-                                ProjectData.ClearProjectError();
+                                My.MyProject.Computer.FileSystem.WriteAllText(currentDirectory+"\\TestFile.txt", "Could not gain access to folder\r\n", true);
                             }
                         }
                     }
                 }
             }
-            catch (Exception ex7)
+            catch (Exception)
             {
-                ProjectData.SetProjectError(ex7);
-                My.MyProject.Computer.FileSystem.WriteAllText(Path+"\\TestFile.txt", "failed to delete icons\r\n", true);
-                ProjectData.ClearProjectError();
+                My.MyProject.Computer.FileSystem.WriteAllText(currentDirectory+"\\TestFile.txt", "failed to delete icons\r\n", true);
             }
 
             try
             {
-                Object shDesktop2 = (Object)"Desktop";
+                Object shDesktop2 = "Desktop";
 
-                String shortcutAddress = Conversions.ToString(((IWshRuntimeLibrary.IWshShell3)shell).SpecialFolders.Item(ref shDesktop2));
+                String shortcutAddress = Conversions.ToString(shell.SpecialFolders.Item(ref shDesktop2));
                 IWshRuntimeLibrary.IWshShortcut shortcut = (IWshRuntimeLibrary.IWshShortcut)shell.CreateShortcut(shortcutAddress + "\\Landarex-Calc PE Version.lnk");
-                shortcut.TargetPath = Path + "\\Landarex-Calc.exe";
+                shortcut.TargetPath = currentDirectory + "\\Landarex-Calc.exe";
                 shortcut.WindowStyle = 1;
-                shortcut.WorkingDirectory = Path;
-                shortcut.IconLocation = Path + "\\landarex01.ico";
+                shortcut.WorkingDirectory = currentDirectory;
+                shortcut.IconLocation = currentDirectory + "\\landarex01.ico";
                 shortcut.Save();
-                shortcut = null;
                 result = true;
             }
-            catch (Exception ex6)
+            catch (Exception ex)
             {
-                Exception ex4 = ex6;
-                ProjectData.SetProjectError(ex4);
-                Exception ex3 = ex4;
-                My.MyProject.Computer.FileSystem.WriteAllText(Path+"\\logfile.txt", "Systemexception: {0}" + ex3.ToString() + "\r\n", true);
+                My.MyProject.Computer.FileSystem.WriteAllText(currentDirectory+"\\logfile.txt", "Systemexception: {0}" + ex.ToString() + "\r\n", true);
                 result = false;
-                ProjectData.ClearProjectError();
                 return result;
             }
 
@@ -344,11 +308,9 @@ namespace ConsoleApplication1 {
                 SHChangeNotify(0x8000000, 0, 0, 0);
                 Console.WriteLine("called SHChangeNotify by now");
             }
-            catch (Exception pr)
+            catch (Exception)
             {
-                ProjectData.SetProjectError(pr);
                 Console.WriteLine("had a problem");
-                ProjectData.ClearProjectError();
             }
             return result;
         }
