@@ -1,7 +1,7 @@
 Public Class Update
     Public WithEvents ftp2 As New Chilkat.Ftp2()
     Const RegistryPath As String = "Software\landarex\fenvovo\"
-    Private tempbool As Boolean = False
+    Private updateAvailable As Boolean = False
 
 Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.FtpPercentDoneEventArgs) Handles ftp2.OnFtpPercentDone
         ProgressBar1.Value = args.PercentDone
@@ -22,10 +22,8 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
             Exit Sub
         End If
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
-        Dim ProgName As String
-        ProgName = Process.GetCurrentProcess.MainModule.ModuleName
-        Dim P As Process() = System.Diagnostics.Process.GetProcessesByName("Fenvovo")
-        For Each proc As Process In P
+        Dim processes As Process() = System.Diagnostics.Process.GetProcessesByName("Fenvovo")
+        For Each proc As Process In processes
             Try
                 proc.CloseMainWindow()
             Catch ex As Exception
@@ -41,9 +39,8 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
             End If
             proc.Close()
         Next
-        ProgName = Process.GetCurrentProcess.MainModule.ModuleName
-        P = System.Diagnostics.Process.GetProcessesByName("Landarex-Calc")
-        For Each proc As Process In P
+        processes = System.Diagnostics.Process.GetProcessesByName("Landarex-Calc")
+        For Each proc As Process In processes
             Try
                 proc.CloseMainWindow()
             Catch ex As Exception
@@ -60,24 +57,23 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
             proc.Close()
         Next
         'find out if any instances of landarex_update are running, exit
-        ProgName = Process.GetCurrentProcess.MainModule.ModuleName
-        P = System.Diagnostics.Process.GetProcessesByName("landarex_update")
+        processes = System.Diagnostics.Process.GetProcessesByName("landarex_update")
         System.Threading.Thread.Sleep(2000)
-        For Each proc As Process In P
+        For Each proc As Process In processes
             My.Computer.FileSystem.WriteAllText(sourcePath & "\logfile.txt", "found landarex_update" + vbCrLf, True)
             Windows.Forms.Cursor.Current = Cursors.Default
             End
         Next
 
-        If tempbool = True Then
+        If updateAvailable = True Then
             If get_grabupdate() = True Then
                 If System.IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\landarex_update.exe") Then
-                    Dim P1 As New Process()
-                    P1.StartInfo.WindowStyle = ProcessWindowStyle.Normal
-                    P1.StartInfo.CreateNoWindow = True
-                    P1.StartInfo.UseShellExecute = True
-                    P1.StartInfo.FileName = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\landarex_update.exe"
-                    P1.Start()
+                    Dim updateProcess As New Process()
+                    updateProcess.StartInfo.WindowStyle = ProcessWindowStyle.Normal
+                    updateProcess.StartInfo.CreateNoWindow = True
+                    updateProcess.StartInfo.UseShellExecute = True
+                    updateProcess.StartInfo.FileName = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\landarex_update.exe"
+                    updateProcess.Start()
                 End If
             End If
         End If
@@ -97,13 +93,13 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
     End Sub
 
     Public Function get_version() As Boolean
-        Dim reportAB As Boolean = False
+        Dim updateFound As Boolean = False
         Dim crypt As New Chilkat.Crypt2()
         Dim unlockCode As String
         unlockCode = "YOUR_CHILKAT_CRYPT_UNLOCK_CODE"
-        Dim successAB As Boolean
-        successAB = crypt.UnlockComponent(unlockCode)
-        If (successAB <> True) Then
+        Dim success As Boolean
+        success = crypt.UnlockComponent(unlockCode)
+        If (success <> True) Then
             MsgBox("failure to verify")
             End
         End If
@@ -124,11 +120,11 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
             Exit Function
         End If
         Dim sdoc As String = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\landarex_version.xml"
-        Dim currentxmlAB As New Xml.XmlDocument
-        currentxmlAB.Load(sdoc)
-        Dim newversion As Double
-        Dim sasiversionXML As Xml.XmlNodeList = currentxmlAB.GetElementsByTagName("version")
-        newversion = Val(sasiversionXML.Item(0).InnerText)
+        Dim versionDoc As New Xml.XmlDocument
+        versionDoc.Load(sdoc)
+        Dim installedVersion As Double
+        Dim sasiversionXML As Xml.XmlNodeList = versionDoc.GetElementsByTagName("version")
+        installedVersion = Val(sasiversionXML.Item(0).InnerText)
         crypt.CryptAlgorithm = "aes"
         crypt.KeyLength = 128
         crypt.SecretKey = crypt.GenerateSecretKey("YOUR_AES_PASSPHRASE")
@@ -137,8 +133,8 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
         Dim encFilename As String
         encFilename = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_version.dat"
         decFilename = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_version.xml"
-        successAB = crypt.CkDecryptFile(encFilename, decFilename)
-        If (successAB <> True) Then
+        success = crypt.CkDecryptFile(encFilename, decFilename)
+        If (success <> True) Then
             crypt.SaveLastError("cryptError2.txt")
             RichTextBox1.Text = "Unexpected error file 2"
             cleanup("XYZ")
@@ -146,29 +142,29 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
         End If
         encFilename = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_pkg.dat"
         decFilename = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_pkg.zip"
-        successAB = crypt.CkDecryptFile(encFilename, decFilename)
-        If (successAB <> True) Then
+        success = crypt.CkDecryptFile(encFilename, decFilename)
+        If (success <> True) Then
             crypt.SaveLastError("cryptError2.txt")
         End If
 
         sdoc = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_version.xml"
-        currentxmlAB.Load(sdoc)
-        Dim upversion As Double
-        sasiversionXML = currentxmlAB.GetElementsByTagName("version")
-        upversion = Val(sasiversionXML.Item(0).InnerText)
+        versionDoc.Load(sdoc)
+        Dim serverVersion As Double
+        sasiversionXML = versionDoc.GetElementsByTagName("version")
+        serverVersion = Val(sasiversionXML.Item(0).InnerText)
         'check version
-        If upversion > newversion Then
-            sasiversionXML = currentxmlAB.GetElementsByTagName("notes")
+        If serverVersion > installedVersion Then
+            sasiversionXML = versionDoc.GetElementsByTagName("notes")
             RichTextBox1.Text = sasiversionXML.Item(0).InnerText
             Button1.Enabled = True
-            reportAB = True
+            updateFound = True
         Else
             RichTextBox1.Text = "No new updates are available."
             Button1.Enabled = False
             cleanup("XYZ")
         End If
         Windows.Forms.Cursor.Current = Cursors.Default
-        Return reportAB
+        Return updateFound
     End Function
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -182,8 +178,8 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
         Dim ftp_server As String
         Dim ftp_username As String
         Dim ftp_password As String
-        Dim REMOTEFILE As String
-        Dim LOCALFILE As String
+        Dim localFile As String
+        Dim remoteFile As String
         'create the temp directory in the installation folder
         Dim diDirinfo As System.IO.DirectoryInfo
         Dim paths As String
@@ -225,8 +221,8 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
                 End Try
             End If
             paths = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_version.dat"
-            REMOTEFILE = paths
-            LOCALFILE = "landarex_version.dat"
+            localFile = paths
+            remoteFile = "landarex_version.dat"
             sizeInBytes = ftp2.GetSizeByName("landarex_version.dat")
             If (sizeInBytes < 0) Then
                 MsgBox("No new updates for landarex_version.dat are posted")
@@ -237,7 +233,7 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
                 MsgBox("No new updates for landarex_pkg.dat are posted")
                 End
             End If
-            success = ftp2.GetFile(LOCALFILE, REMOTEFILE)
+            success = ftp2.GetFile(remoteFile, localFile)
             If (success <> True) Then
                 RichTextBox1.Text = ftp2.LastErrorText
                 ftp2.Disconnect()
@@ -246,9 +242,9 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
             ProgressBar1.Value = 0
             Windows.Forms.Cursor.Current = Cursors.WaitCursor
             paths = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_pkg.dat"
-            REMOTEFILE = paths
-            LOCALFILE = "landarex_pkg.dat"
-            success = ftp2.GetFile(LOCALFILE, REMOTEFILE)
+            localFile = paths
+            remoteFile = "landarex_pkg.dat"
+            success = ftp2.GetFile(remoteFile, localFile)
             If (success <> True) Then
                 RichTextBox1.Text = ftp2.LastErrorText
                 ftp2.Disconnect()
@@ -256,7 +252,7 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
             End If
             ftp2.Disconnect()
             'run get_version
-            tempbool = get_version()
+            updateAvailable = get_version()
         Else
             RichTextBox1.Text = "Network not available"
         End If
@@ -264,49 +260,43 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
     End Sub
 
     Public Function check_file_reqts(ByVal testfile As String) As Boolean
-        Dim tempbool As Boolean = False
-        If System.IO.File.Exists(testfile) Then
-            tempbool = True
-        Else
-            tempbool = False
-        End If
-        Return tempbool
+        Return System.IO.File.Exists(testfile)
     End Function
 
-    Private Sub cleanup(Optional ByVal probx As String = "XYZ")
+    Private Sub cleanup(Optional ByVal calledFrom As String = "XYZ")
         If System.IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_version.dat") Then
             Try
                 System.IO.File.Delete(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_version.dat")
             Catch ex As Exception
-                MsgBox("Cleanup failed as called from " + probx + " and exception " + ex.ToString)
+                MsgBox("Cleanup failed as called from " + calledFrom + " and exception " + ex.ToString)
             End Try
         End If
         If System.IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_pkg.dat") Then
             Try
                 System.IO.File.Delete(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_pkg.dat")
             Catch ex As Exception
-                MsgBox("Cleanup failed as called from " + probx + " and exception " + ex.ToString)
+                MsgBox("Cleanup failed as called from " + calledFrom + " and exception " + ex.ToString)
             End Try
         End If
         If System.IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_version.xml") Then
             Try
                 System.IO.File.Delete(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_version.xml")
             Catch ex As Exception
-                MsgBox("Cleanup failed as called from " + probx + " and exception " + ex.ToString)
+                MsgBox("Cleanup failed as called from " + calledFrom + " and exception " + ex.ToString)
             End Try
         End If
         If System.IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_pkg.zip") Then
             Try
                 System.IO.File.Delete(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\temp\landarex_pkg.zip")
             Catch ex As Exception
-                MsgBox("Cleanup failed as called from " + probx + " and exception " + ex.ToString)
+                MsgBox("Cleanup failed as called from " + calledFrom + " and exception " + ex.ToString)
             End Try
         End If
         If System.IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\landarex_pkg.zip") Then
             Try
                 System.IO.File.Delete(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\landarex_pkg.zip")
             Catch ex As Exception
-                MsgBox("Cleanup failed as called from " + probx + " and exception " + ex.ToString)
+                MsgBox("Cleanup failed as called from " + calledFrom + " and exception " + ex.ToString)
             End Try
         End If
     End Sub
@@ -322,9 +312,9 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
         Dim crypt As New Chilkat.Crypt2()
         Dim unlockCode As String
         unlockCode = "YOUR_CHILKAT_CRYPT_UNLOCK_CODE"
-        Dim successAB As Boolean
-        successAB = crypt.UnlockComponent(unlockCode)
-        If (successAB <> True) Then
+        Dim cryptUnlocked As Boolean
+        cryptUnlocked = crypt.UnlockComponent(unlockCode)
+        If (cryptUnlocked <> True) Then
             Exit Function
         End If
         Dim grabdoc As String
@@ -350,8 +340,8 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
             Dim ftp_server As String
             Dim ftp_username As String
             Dim ftp_password As String
-            Dim REMOTEFILE As String
-            Dim LOCALFILE As String
+            Dim localFile As String
+            Dim remoteFile As String
             ftp2.EnableEvents = True
             ftp_server = My.Settings.FTPHOST
             ftp_username = My.Settings.FTPUSERNAME
@@ -379,9 +369,9 @@ Private Sub ftp2_OnFtpPercentDone(ByVal sender As Object, ByVal args As Chilkat.
                 Return False
             End If
             grabdoc = IO.Path.GetDirectoryName(Application.ExecutablePath) & "\landarex_update.dat"
-            REMOTEFILE = grabdoc
-            LOCALFILE = "landarex_update.dat"
-            success = ftp2.GetFile(LOCALFILE, REMOTEFILE)
+            localFile = grabdoc
+            remoteFile = "landarex_update.dat"
+            success = ftp2.GetFile(remoteFile, localFile)
             If (success <> True) Then
                 ftp2.Disconnect()
                 Return False
