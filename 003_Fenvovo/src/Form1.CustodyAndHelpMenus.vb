@@ -261,8 +261,8 @@ Partial Public Class Form1
     comments = ""
     ' The count is read once when the loop starts. Removing item 1 that many times empties the
     ' 1-based collection.
-    For z As Integer = 1 To tiredfoot.Count
-      tiredfoot.Remove(1)
+    For z As Integer = 1 To footnotes.Count
+      footnotes.Remove(1)
     Next
 
     ' lasttype must be False before the custody index is reset, so the change handler treats the
@@ -405,29 +405,24 @@ Partial Public Class Form1
   End Sub
 
   Private Sub ContentsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContentsToolStripMenuItem.Click
-    Dim currentPath As String
-    Dim appdatapath As String
-    currentPath = Environment.CurrentDirectory
-    appdatapath = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
-
     ' The updater is launched only when getupdateR returns True and the updater file is present in
     ' sasifolder.
     If getupdateR() Then
       If File.Exists(sasifolder + "\updateR.exe") Then
-        Dim pTemp As New Process
-        Dim pTemp_Info As New ProcessStartInfo
-        pTemp_Info.UseShellExecute = True          'Shell
-        pTemp_Info.ErrorDialog = True
-        pTemp_Info.Verb = "runas" 'this will launch admin, but ifshell=false it won't work.
-        pTemp_Info.FileName = sasifolder + "\updateR.exe"
-        pTemp.EnableRaisingEvents = True
-        AddHandler pTemp.Exited, AddressOf OnProcessExit
+        Dim updaterProcess As New Process
+        Dim updaterStartInfo As New ProcessStartInfo
+        updaterStartInfo.UseShellExecute = True          'Shell
+        updaterStartInfo.ErrorDialog = True
+        updaterStartInfo.Verb = "runas" 'this will launch admin, but ifshell=false it won't work.
+        updaterStartInfo.FileName = sasifolder + "\updateR.exe"
+        updaterProcess.EnableRaisingEvents = True
+        AddHandler updaterProcess.Exited, AddressOf OnProcessExit
 
-        pTemp.StartInfo = pTemp_Info
+        updaterProcess.StartInfo = updaterStartInfo
         Try
           ' A failure to start the updater is shown to the user with the exception text and is not
           ' raised further.
-          pTemp.Start()
+          updaterProcess.Start()
         Catch ex As Exception
           MsgBox("insufficient permissions to launch update" + vbNewLine + ex.Message)
         End Try
@@ -440,11 +435,10 @@ Partial Public Class Form1
 
   'called when updater.exe is exited -- may not be necessary to check exit code
   Private Sub OnProcessExit(ByVal sender As Object, ByVal e As EventArgs)
-    Dim myPRoc As Process
-    myPRoc = CType(sender, Process)
+    Dim exitedProcess As Process
+    exitedProcess = CType(sender, Process)
     MsgBox("Your Windows firewall maybe preventing the updater from running. Contact your computer administrator")
-    myPRoc.Dispose()
-    myPRoc = Nothing
+    exitedProcess.Dispose()
   End Sub
 
   Private Sub AboutLandarexCalcToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutLandarexCalcToolStripMenuItem.Click

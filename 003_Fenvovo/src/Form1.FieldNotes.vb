@@ -347,14 +347,14 @@ Partial Public Class Form1
         'clear note because event is triggered on every change of the lock check
         notescreen.TextBox1.Text = ""
         Dim i As Integer
-        ' tiredfoot is read as a flat 1-based list of triples: form name, control tag, note text.
+        ' footnotes is read as a flat 1-based list of triples: form name, control tag, note text.
         ' Its count has to be a whole number of triples, or the i + 1 and i + 2 reads run past the
         ' end.
-        For i = 1 To tiredfoot.Count Step 3
+        For i = 1 To footnotes.Count Step 3
             ' The loop does not stop at a match, so if a tag appears more than once the last
             ' triple wins. If nothing matches, the note stays empty from the line above.
-            If CStr(tiredfoot(i)) = "Form1" And tiredfoot(i + 1) = CInt(fm2_control.Tag) Then
-                notescreen.TextBox1.Text = tiredfoot(i + 2)
+            If CStr(footnotes(i)) = "Form1" And footnotes(i + 1) = CInt(fm2_control.Tag) Then
+                notescreen.TextBox1.Text = footnotes(i + 2)
             End If
         Next i
     End Sub

@@ -85,8 +85,8 @@ Partial Public Class Form1
         comb_inc.Text = "" : adj_comb_inc.Text = ""
         comments = ""
 
-        For i As Integer = 1 To tiredfoot.Count
-            tiredfoot.Remove(1)
+        For i As Integer = 1 To footnotes.Count
+            footnotes.Remove(1)
         Next
 
         lasttype = False

@@ -370,10 +370,9 @@ Partial Public Class Form1
     Dim file As String
     Dim savefile As String
     Dim got As Boolean
-    dim DocUrl as String
-    dim dirUrl as String
-    Dim v1 As Double
-    Dim v2 As Double
+    dim tempPath as String
+    Dim serverVersion As Double
+    Dim installedVersion As Double
     dim size As Long
     dim hostname as String
     dim ftpUsername as String
@@ -382,19 +381,19 @@ Partial Public Class Form1
 
     Dim crypt As New _
         Chilkat.Crypt2()
-    Dim tf1 As Boolean = crypt.UnlockComponent("<CHILKAT_CRYPT_UNLOCK_CODE>")
-    If (tf1 <> True) Then
+    Dim success As Boolean = crypt.UnlockComponent("<CHILKAT_CRYPT_UNLOCK_CODE>")
+    If (success <> True) Then
     Else
-      tf1 = ftp2.UnlockComponent("<CHILKAT_FTP_UNLOCK_CODE>")
-      If (tf1 <> True) Then
+      success = ftp2.UnlockComponent("<CHILKAT_FTP_UNLOCK_CODE>")
+      If (success <> True) Then
 
       Else
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
 
 ' first check for new version number
-        Dim fi3 As New System.IO.FileInfo(Module1.sasifolder & "\landarex_version.xml")
-        If Not fi3.Exists() Then
+        Dim versionFile As New System.IO.FileInfo(Module1.sasifolder & "\landarex_version.xml")
+        If Not versionFile.Exists() Then
           GoTo err_
 
         End If
@@ -412,28 +411,28 @@ Partial Public Class Form1
           ftp2.HeartbeatMs = 100
 
 
-          tf1 = ftp2.Connect()
-          If (tf1 <> True) Then
+          success = ftp2.Connect()
+          If (success <> True) Then
             GoTo err_
           End If
 
           ftp2.Passive = True
 
 
-          dirUrl = Module1.sasifolder & "\temp\"
-          Dim di4 As New System.IO.DirectoryInfo(dirUrl)
-          If Not di4.Exists() Then
+          tempPath = Module1.sasifolder & "\temp\"
+          Dim tempDir As New System.IO.DirectoryInfo(tempPath)
+          If Not tempDir.Exists() Then
             Try
-              System.IO.Directory.CreateDirectory(dirUrl)
+              System.IO.Directory.CreateDirectory(tempPath)
             Catch ex As Exception
               GoTo err_
             End Try
           End If
 
 
-          dirUrl = Module1.sasifolder & "\temp\landarex_version.dat"
+          tempPath = Module1.sasifolder & "\temp\landarex_version.dat"
 
-          savefile = dirUrl
+          savefile = tempPath
 
           file = "landarex_version.dat"
           size = ftp2.GetSizeByName(file)
@@ -442,8 +441,8 @@ Partial Public Class Form1
             GoTo err_
           End If
 
-          tf1 = ftp2.GetFile(file, savefile)
-          If (tf1 <> True) Then
+          success = ftp2.GetFile(file, savefile)
+          If (success <> True) Then
             GoTo err_
           End If
 
@@ -458,7 +457,7 @@ Partial Public Class Form1
 
         Dim tNodes As Xml.XmlNodeList = doc.GetElementsByTagName("version")
 
-        v2 = Val(tNodes.Item(0).InnerText)
+        installedVersion = Val(tNodes.Item(0).InnerText)
 
         'Get encrypted text file file name
 
@@ -467,14 +466,14 @@ Partial Public Class Form1
         crypt.KeyLength = 128
         crypt.SecretKey = crypt.GenerateSecretKey("<UPDATE_SECRET_KEY>")
 
-        Dim fileData1 As String
-        fileData1 = Module1.sasifolder & "\temp\landarex_version.dat"
+        Dim encFilename As String
+        encFilename = Module1.sasifolder & "\temp\landarex_version.dat"
 
-        Dim savefiledata1 As String
-        savefiledata1 = Module1.sasifolder & "\temp\landarex_version.xml"
+        Dim decFilename As String
+        decFilename = Module1.sasifolder & "\temp\landarex_version.xml"
 
-        tf1 = crypt.CkDecryptFile(fileData1, savefiledata1)
-        If (Not tf1) Then
+        success = crypt.CkDecryptFile(encFilename, decFilename)
+        If (Not success) Then
           GoTo err_
         End If
 
@@ -483,9 +482,9 @@ Partial Public Class Form1
 
         tNodes = doc.GetElementsByTagName("version")
 
-        v1 = Val(tNodes.Item(0).InnerText)
+        serverVersion = Val(tNodes.Item(0).InnerText)
 
-        If v1 > v2 Then
+        If serverVersion > installedVersion Then
           Me.updateready = True
           System.Windows.Forms.Cursor.Current = Cursors.Default
           Dim res As Integer
@@ -494,15 +493,13 @@ Partial Public Class Form1
           Select Case res
             Case vbYes
 
-              DocUrl = System.Environment.CurrentDirectory
-
               got = getupdateR()
 
               If got = True Then
                 If System.IO.File.Exists(Module1.sasifolder & "\updateR.exe") Then
 
 
-                  Dim process3 As New System.Diagnostics.Process()
+                  Dim updaterProcess As New System.Diagnostics.Process()
                   Dim startInfo As New System.Diagnostics.ProcessStartInfo()
                   startInfo.UseShellExecute = True
                   startInfo.ErrorDialog = True
@@ -511,15 +508,15 @@ Partial Public Class Form1
                   startInfo.Verb = "runas"
                   startInfo.FileName = Module1.sasifolder & "\updateR.exe"
 
-                  process3.EnableRaisingEvents = True
+                  updaterProcess.EnableRaisingEvents = True
 
-                  AddHandler process3.Exited, AddressOf OnProcessExit
+                  AddHandler updaterProcess.Exited, AddressOf OnProcessExit
 
-                  process3.StartInfo = startInfo
+                  updaterProcess.StartInfo = startInfo
 
                   Try
 
-                    process3.Start()
+                    updaterProcess.Start()
                   Catch ex As Exception
                     MsgBox("insufficient permissions to launch update" & vbCrLf & ex.Message)
                   End Try

@@ -84,13 +84,13 @@ Partial Public Class Form1
                 Dim chk As TextBox = ctl
                 If Not IsNothing(chk.Tag) Then
                     If Len(Trim(chk.Tag)) Then
-                        ' tiredfoot is read as a 1-based flat list of triples (form name, tag,
+                        ' footnotes is read as a 1-based flat list of triples (form name, tag,
                         ' footnote text), so the footnote number is the triple's position: i = 1
                         ' gives 1, i = 4 gives 2, i = 7 gives 3.
-                        For i = 1 To tiredfoot.Count Step 3
-                            If tiredfoot(i) = "Form1" And tiredfoot(i + 1) = chk.Tag Then
+                        For i = 1 To footnotes.Count Step 3
+                            If footnotes(i) = "Form1" And footnotes(i + 1) = chk.Tag Then
                                 lookn = Int(i / 3) + 1
-                                head = head & "* " & lookn & " " & tiredfoot(i + 2) & c
+                                head = head & "* " & lookn & " " & footnotes(i + 2) & c
                             End If
                         Next
 

@@ -12,7 +12,7 @@ Partial Public Class Form1
 
         Dim PREVIEWSTR As String
         Dim skx As String
-        Dim numarray(), fieldarray() As String
+        Dim fieldarray() As String
         Dim hashfields As Hashtable
         Dim varname, indx As String
         Dim ctl As Control
@@ -716,7 +716,6 @@ Partial Public Class Form1
         End If
 
         ' fieldarray has slots 0 to 60, but the table below maps only the tags "1" to "18".
-        ReDim numarray(60)
         ReDim fieldarray(60)
         hashfields = New Hashtable
         hashfields.Add("1", 1)
@@ -749,16 +748,16 @@ Partial Public Class Form1
                     If Len(Trim(txtbox.Tag)) Then
                         varname = txtbox.Tag
                         indx = hashfields(varname)
-                        ' tiredfoot is read as triples starting at index 1: a form name, a tag,
+                        ' footnotes is read as triples starting at index 1: a form name, a tag,
                         ' then a third value. The field number is the 1-based position of the
                         ' triple: ik = 1, 4, 7 gives Int(ik / 3) + 1 = 1, 2, 3. When several
                         ' triples match the same tag, the last one wins.
-                        For ik = 1 To tiredfoot.Count Step 3
-                            If tiredfoot(ik) = "Form1" And tiredfoot(ik + 1) = txtbox.Tag Then
+                        For ik = 1 To footnotes.Count Step 3
+                            If footnotes(ik) = "Form1" And footnotes(ik + 1) = txtbox.Tag Then
                                 Dim atemp As Object
                                 Dim htemp As Object
                                 atemp = Int(ik / 3) + 1
-                                htemp = tiredfoot(ik + 2)
+                                htemp = footnotes(ik + 2)
                                 fieldarray(Val(indx)) = atemp
                             End If
                         Next ik

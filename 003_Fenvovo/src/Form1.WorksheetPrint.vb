@@ -21,10 +21,8 @@ Partial Public Class Form1
         Dim errstr As String
         rand1 = ""
 
-        Dim pagewidth, pageheight, centerw, centerh As Integer
-        pageheight = 792 : pagewidth = 612
-        centerh = Int(pageheight / 2)
-        centerw = Int(pagewidth / 2)
+        Dim pagewidth As Integer
+        pagewidth = 612
         '*******************************************
 
         With AxPdfBox1
@@ -238,8 +236,6 @@ DoneError:
         Dim quote As String, k As Short, f As Integer, max As Integer
         Dim bufferc As String = ""
         Dim FieldCollection As New Collection
-        Dim fg1 As Boolean
-        fg1 = False
         quote = Chr(34)
         k = 0
         max = Len(stra)

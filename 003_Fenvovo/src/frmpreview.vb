@@ -97,16 +97,16 @@ Public Class frmpreview
         ShowPageRange()
     End Sub
     ''' <summary>
-    ''' Reads client.pdf from the executable's folder, stamps h2o at 45 degrees centred on the page,
+    ''' Reads client.pdf from the executable's folder, stamps watermarkText at 45 degrees centred on the page,
     ''' and overwrites the same file.
     ''' </summary>
-    Private Sub add_watermark(ByVal h2o As String)
+    Private Sub add_watermark(ByVal watermarkText As String)
         pdfviewer.ActivateLicense("PDFTOOLKIT-LICENSE-KEY")
         Me.pdfdoc.ActivateLicense("PDFTOOLKIT-LICENSE-KEY")
         Me.pdfdoc.LoadFromFile(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & "client.pdf")
         Dim watermark As PDFtoolkitX.gtTextWatermarkTemplateX = pdfdoc.GetTextWatermark
         With watermark
-            .Text = h2o
+            .Text = watermarkText
             .Angle = 45       'set angle to 45
             .Font.Name = "Arial"
             .Font.Size = 55

@@ -35,7 +35,7 @@ Module Module1
     Public server_cust_email As String = "" 'customer email on record
 
     Public mainpreparer As String = ""
-    Public tiredfoot As Microsoft.VisualBasic.Collection  'need to collect the footnotes along with the page hit
+    Public footnotes As Microsoft.VisualBasic.Collection  'need to collect the footnotes along with the page hit
     Public md_hash As New Hashtable
     Public md_hash2010 As New Hashtable
     Public md_legacy As Boolean = True
@@ -45,7 +45,7 @@ Module Module1
         Dim message As String
         Dim grabit As Boolean = False  ' force exit if fail to obtain new version, leave false
         Splash.Show() : Debug.Print(sasifolder) : Application.DoEvents()
-        tiredfoot = New Collection
+        footnotes = New Collection
         load_mdtable()
         Cursor.Current = Cursors.WaitCursor
 
@@ -242,8 +242,8 @@ errorhandler:
 
         adjustnotes = inputnotes
         If inputnotes.Count = 0 Then Exit Function
-        Dim rubworksheet(300) As String, pages(300) As Integer 'array part of class used to adjust notes
-        Dim newspperrubworksheet(300) As String
+        Dim pages(300) As Integer 'array part of class used to adjust notes
+        Dim pagenotes(300) As String
         Dim subnames(2) As String
         subnames(0) = "Form1"
         subnames(1) = "Tabulate01"
@@ -261,28 +261,26 @@ errorhandler:
         For indx = 0 To 2
             For footer = 1 To c1.Count Step 3
                 If c1(footer) = subnames(indx) <> 0 Then
-                    rubworksheet(c1.Item(footer + 1)) = subnames(indx)
                     pages(c1.Item(footer + 1)) = c1.Item(footer + 1)
-                    newspperrubworksheet(c1.Item(footer + 1)) = c1.Item(footer + 2)
+                    pagenotes(c1.Item(footer + 1)) = c1.Item(footer + 2)
                 End If
             Next
 
             For footer = 0 To 299
-                If Len(Trim(newspperrubworksheet(footer))) > 0 Then
+                If Len(Trim(pagenotes(footer))) > 0 Then
                     c2.Add(subnames(indx))
                     c2.Add(pages(footer))
-                    c2.Add(newspperrubworksheet(footer))
+                    c2.Add(pagenotes(footer))
                 End If
             Next
 
             For footer = 0 To 299
-                rubworksheet(footer) = ""
                 pages(footer) = 0
-                newspperrubworksheet(footer) = ""
+                pagenotes(footer) = ""
             Next
 
         Next
-        tiredfoot.Clear() 'to avoid confusing the program clear out current collection
+        footnotes.Clear() 'to avoid confusing the program clear out current collection
         If c2.Count <> 0 Then
             For footer = 1 To c2.Count
                 inputnotes.Add(c2(footer)) 'add back newly renumbered collection
@@ -330,7 +328,7 @@ errorhandler:
     Function lookup(ByVal income As Integer, ByVal kids As Integer) As Integer
 
         Dim mdstring() As String
-        Dim strToken11() As Char = {","c}
+        Dim separator() As Char = {","c}
         Dim src As String
         Dim increase As Double
 
@@ -367,7 +365,7 @@ errorhandler:
 
                 src = CStr(md_hash2010(CStr(income)))
 
-                mdstring = src.Split(strToken11)
+                mdstring = src.Split(separator)
                 lookup = mdstring(Val(kids))
 
             End If
@@ -401,7 +399,7 @@ errorhandler:
 
                 income = Int(income / 50) * 50
                 src = CStr(md_hash(CStr(income)))
-                mdstring = src.Split(strToken11)
+                mdstring = src.Split(separator)
                 lookup = CDbl(mdstring(Val(kids))) + increase
 
                 Exit Function
@@ -413,7 +411,7 @@ errorhandler:
                 End If
 
                 src = CStr(md_hash(CStr(income)))
-                mdstring = src.Split(strToken11)
+                mdstring = src.Split(separator)
                 lookup = mdstring(Val(kids))
 
 
@@ -759,16 +757,16 @@ errorhandler:
         Dim k As Integer
 
         ''----------------------------------------------------------------------------
-        ''adding notes as footnote element of tiredfoot collection
+        ''adding notes as footnote element of footnotes collection
         ''(page, controlnumber,note,page, controlnumber,note,etc)
 
-        For k = 1 To tiredfoot.Count Step 3
+        For k = 1 To footnotes.Count Step 3
             xmltextwriter.WriteStartElement("footnote")
             xmltextwriter.WriteStartElement("controlnumber")
-            xmltextwriter.WriteString(tiredfoot(k + 1)) 'control number to tie the note to the field
+            xmltextwriter.WriteString(footnotes(k + 1)) 'control number to tie the note to the field
             xmltextwriter.WriteEndElement()
             xmltextwriter.WriteStartElement("note")
-            xmltextwriter.WriteString(tiredfoot(k + 2)) 'the note
+            xmltextwriter.WriteString(footnotes(k + 2)) 'the note
             xmltextwriter.WriteEndElement()
             xmltextwriter.WriteEndElement() 'end of current node
         Next k
@@ -1069,9 +1067,9 @@ errorhandler:
                 Dim xnode As Integer
 
                 For xnode = 0 To xnodolist.Count - 1 'lower bound zero
-                    tiredfoot.Add("Form1")
-                    tiredfoot.Add(xnodolist(xnode).ChildNodes(0).InnerXml)
-                    tiredfoot.Add(xnodolist(xnode).ChildNodes(1).InnerText)
+                    footnotes.Add("Form1")
+                    footnotes.Add(xnodolist(xnode).ChildNodes(0).InnerXml)
+                    footnotes.Add(xnodolist(xnode).ChildNodes(1).InnerText)
                 Next xnode
 
                 headername = xfilename  'name of the current file
@@ -1083,24 +1081,24 @@ errorhandler:
             ElseIf Path.GetExtension(xfilename) = ".sas" Then
 
                 Dim wrksheet1 As New wrksheet
-                ' work with collection mdhash
-                Dim md_hash As New Hashtable
-                md_hash.Add("3", 1)     ' NAME OF MARRIAGE DISSO
-                md_hash.Add("4", 2)       ' PETITIONER NAME
-                md_hash.Add("5", 3)       ' RESPONDENT NAME
-                md_hash.Add("6", 4)       ' combined income monthly
-                md_hash.Add("7", 13)      ' combined income weekly
-                md_hash.Add("8", 14)      ' previous child support
-                md_hash.Add("9", 5)       ' adjusted gross income (petitioner)
-                md_hash.Add("10", 6)      ' health insurance monthly
-                md_hash.Add("11", 7)      ' child support 93.3%
-                md_hash.Add("12", 8)      ' child support 94%
-                md_hash.Add("15", 9)      ' child support 95%
-                md_hash.Add("16", 10)     ' internsubstantial living expense
-                md_hash.Add("17", 11)     ' substantial equal visitation
-                md_hash.Add("18", 12)     ' special circumstance
-                md_hash.Add("19", 15)      ' section 5.5 recommended payment (what it would be)
-                md_hash.Add("20", 16)      ' section recommended payment (what it is)
+                ' work with collection sas_tags
+                Dim sas_tags As New Hashtable
+                sas_tags.Add("3", 1)     ' NAME OF MARRIAGE DISSO
+                sas_tags.Add("4", 2)       ' PETITIONER NAME
+                sas_tags.Add("5", 3)       ' RESPONDENT NAME
+                sas_tags.Add("6", 4)       ' combined income monthly
+                sas_tags.Add("7", 13)      ' combined income weekly
+                sas_tags.Add("8", 14)      ' previous child support
+                sas_tags.Add("9", 5)       ' adjusted gross income (petitioner)
+                sas_tags.Add("10", 6)      ' health insurance monthly
+                sas_tags.Add("11", 7)      ' child support 93.3%
+                sas_tags.Add("12", 8)      ' child support 94%
+                sas_tags.Add("15", 9)      ' child support 95%
+                sas_tags.Add("16", 10)     ' internsubstantial living expense
+                sas_tags.Add("17", 11)     ' substantial equal visitation
+                sas_tags.Add("18", 12)     ' special circumstance
+                sas_tags.Add("19", 15)      ' section 5.5 recommended payment (what it would be)
+                sas_tags.Add("20", 16)      ' section recommended payment (what it is)
 
                 FileOpen(1, xfilename, OpenMode.Binary)
                 FileGet(1, wrksheet1)
@@ -1163,17 +1161,15 @@ errorhandler:
                 Form1.district.Checked = wrksheet1.MDform(48)
                 Form1.Nowdate.Text = Format(wrksheet1.MDform(51), "mm/dd/yyyy")
 
-                Dim xtype1, xtype2 As Long
+                Dim xtype2 As Long
                 Dim sbfootnote As String
                 Dim x_note As Integer
-                Dim x_page As Long
 
                 Dim start_f1 As Long
                 Dim start_f2 As Long
                 Dim start_x As Long
                 Dim end_x As Long
 
-                xtype1 = Val(wrksheet1.MDform(96))
                 xtype2 = Val(wrksheet1.MDform(97))
                 start_x = Val(wrksheet1.MDform(98))
                 end_x = Val(wrksheet1.MDform(99))
@@ -1195,15 +1191,14 @@ errorhandler:
 
                 start_f1 = xtype2 + 100
                 start_f2 = start_f1 + start_x
-                x_page = start_f2 + end_x
 
                 For x_note = 1 To end_x Step 3
 
                     If wrksheet1.MDform(start_f2 + x_note) = "Form1" Then
-                        tiredfoot.Add(wrksheet1.MDform(start_f2 + x_note))
+                        footnotes.Add(wrksheet1.MDform(start_f2 + x_note))
                         sbfootnote = wrksheet1.MDform(start_f2 + x_note + 1)
-                        tiredfoot.Add(md_hash(sbfootnote))  'create internal note for page ref 's to md_hash table
-                        tiredfoot.Add(wrksheet1.MDform(start_f2 + x_note + 2))
+                        footnotes.Add(sas_tags(sbfootnote))  'create internal note for page ref 's to sas_tags table
+                        footnotes.Add(wrksheet1.MDform(start_f2 + x_note + 2))
                     End If
                 Next x_note
 
@@ -1623,8 +1618,6 @@ errorhandler:
     'download and decrypt the updater
     Function getupdateR() As Boolean
 
-        Dim programdir As String = Path.GetDirectoryName(Application.ExecutablePath)
-
         getupdateR = False
 
         Dim succ As Boolean
@@ -1702,9 +1695,8 @@ errorhandler:
             End If
 
             Dim localFile As String = sasifolder + "\updateR.dat"
-            Dim remoteFile As String = localFile
-            Dim remotedumbFile As String = "updateR.dat"
-            succ = ftp2.GetFile(remotedumbFile, remoteFile)
+            Dim remoteFile As String = "updateR.dat"
+            succ = ftp2.GetFile(remoteFile, localFile)
             If (Not succ) Then
                 ftp2.Disconnect()
                 MsgBox("Your firewall or other software may be blocking your download")
@@ -1742,8 +1734,6 @@ myerror:
     End Function
 
     Function get_grabupdate() As Boolean
-
-        Dim programdir As String = Environment.CurrentDirectory
 
 
         get_grabupdate = False
@@ -1820,9 +1810,8 @@ myerror:
             End If
 
             Dim localFile As String = sasifolder + "\landarex_update.dat"
-            Dim remoteFile As String = localFile
-            Dim remotedumbFile As String = "landarex_update.dat"
-            succ = ftp2.GetFile(remotedumbFile, remoteFile)
+            Dim remoteFile As String = "landarex_update.dat"
+            succ = ftp2.GetFile(remoteFile, localFile)
             If (Not succ) Then
                 ftp2.Disconnect()
                 get_grabupdate = False
@@ -1895,9 +1884,6 @@ myerror:
     End Sub
 
     Sub stopupdate()
-        Dim currentProcessName As String = _
-            Process.GetCurrentProcess().MainModule.ModuleName
-
         For Each proc As Process In _
                Process.GetProcessesByName("landarex_update")
             proc.CloseMainWindow()

@@ -10,7 +10,7 @@ Public Class notescreen
 
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub notescreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Centers the form on the primary screen's working area. The halves are Doubles and are
         ' rounded to Integer for the Point.
         Me.Location = New Point((Screen.PrimaryScreen.WorkingArea.Width - Me.Size.Width) / 2, (Screen.PrimaryScreen.WorkingArea.Height - Me.Size.Height) / 2)
@@ -20,12 +20,12 @@ Public Class notescreen
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
 
-        ' The note is appended to tiredfoot as three entries in this order: source form name,
-        ' fm1_index, trimmed text. adjustnotes then returns the list that replaces tiredfoot.
-        tiredfoot.Add("Form1")
-        tiredfoot.Add(fm1_index)
-        tiredfoot.Add(Trim(TextBox1.Text))
-        tiredfoot = adjustnotes(tiredfoot)
+        ' The note is appended to footnotes as three entries in this order: source form name,
+        ' fm1_index, trimmed text. adjustnotes then returns the list that replaces footnotes.
+        footnotes.Add("Form1")
+        footnotes.Add(fm1_index)
+        footnotes.Add(Trim(TextBox1.Text))
+        footnotes = adjustnotes(footnotes)
 
         TextBox1.Focus()
         Form1.fm1_control.Focus()
@@ -36,7 +36,7 @@ Public Class notescreen
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' Cancel closes without touching tiredfoot.
+        ' Cancel closes without touching footnotes.
         TextBox1.Focus()
         Me.Close()
 

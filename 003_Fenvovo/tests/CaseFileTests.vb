@@ -7,7 +7,7 @@ Public Class CaseFileTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Fenvovo.Module1.fileinuse = ""
-        Fenvovo.Module1.tiredfoot.Clear()
+        Fenvovo.Module1.footnotes.Clear()
         File.Delete(settings)
     End Sub
 
@@ -28,7 +28,7 @@ Public Class CaseFileTests
     End Function
 
     Private Shared Function Notes() As Object()
-        Return Fenvovo.Module1.tiredfoot.Cast(Of Object).Select(Function(o) CObj(CStr(o))).ToArray()
+        Return Fenvovo.Module1.footnotes.Cast(Of Object).Select(Function(o) CObj(CStr(o))).ToArray()
     End Function
 
     Private Shared Function Figures(form As Fenvovo.Form1) As String()
@@ -75,7 +75,7 @@ Public Class CaseFileTests
 
         form.NewToolStripMenuItem.PerformClick()
         Assert.Equal("", form.casenum.Text & form.Monthinc_m.Text & form.childn1.Text & form.comments & Fenvovo.Module1.fileinuse)
-        Assert.Equal(0, Fenvovo.Module1.tiredfoot.Count)
+        Assert.Equal(0, Fenvovo.Module1.footnotes.Count)
         Assert.Equal({"Shared", "237", "128", Format(Now, "MM/dd/yyyy")}, {form.cbo_custody.Text, form.overnights_m.Text, form.overnights_d.Text, form.Nowdate.Text})
 
         ThroughDialog(form, form.OpenToolStripMenuItem, form.OpenFileDialog1, file)
@@ -187,7 +187,7 @@ Public Class CaseFileTests
         ' Done files one note per field, in field order; Cancel changes nothing.
         Assert.Equal({"Form1", "1", "pay stubs", "Form1", "11", "plan"}, Notes())
         Assert.Equal("plan", Note(form.health_ins_m, form.btn_hipf_m))
-        Assert.Equal(6, Fenvovo.Module1.tiredfoot.Count)
+        Assert.Equal(6, Fenvovo.Module1.footnotes.Count)
     End Sub
 
     <Fact>

@@ -20,7 +20,7 @@ Public Class ProgramFolder
                                     "Long Form Financial 2016.pdf", "FL12-201.pdf", "FAQ.pdf"}
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), Path.Combine(Folder, name), True)
         Next
-        Fenvovo.Module1.tiredfoot = New Collection
+        Fenvovo.Module1.footnotes = New Collection
         Fenvovo.Module1.load_mdtable()
     End Sub
 

@@ -59,7 +59,7 @@ Public Class WorksheetTests
                 Assert.Empty(d.Messages)
             End Using
         Finally
-            Fenvovo.Module1.tiredfoot = New Collection
+            Fenvovo.Module1.footnotes = New Collection
         End Try
 
         Assert.Equal("Page :1/1", label)
