@@ -91,7 +91,7 @@ Partial Public Class Form1
     Public seconddob As String
 
     Public thirdname As String
-    Public thriddob As String
+    Public thirddob As String
 
     Public fourthname As String
     Public fourthdob As String
