@@ -52,10 +52,8 @@ namespace ConsoleApplication1 {
                 ProjectData.EndApp();
             }
             Process[] processesByName = Process.GetProcessesByName("updateR");
-            int num = processesByName.Length - 1;
-            for (int i = 0; i <= num; i++)
+            foreach (Process process in processesByName)
             {
-                Process process = processesByName[i];
                 process.CloseMainWindow();
                 process.WaitForExit(1000);
                 if (!process.HasExited)
