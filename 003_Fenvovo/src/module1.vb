@@ -1682,10 +1682,10 @@ errorhandler:
 
             ftp2.Passive = True
 
-            Dim test As Int64
-            test = ftp2.GetSizeByName("updateR.dat")
+            Dim size As Int64
+            size = ftp2.GetSizeByName("updateR.dat")
 
-            If test < 0 Then
+            If size < 0 Then
                 MsgBox("No new updates for the Updater are posted")
                 ftp2.Disconnect()
                 Cursor.Current = Cursors.Default
@@ -1798,10 +1798,10 @@ myerror:
 
             ftp2.Passive = True
 
-            Dim test As Int64
-            test = ftp2.GetSizeByName("landarex_update.dat")
+            Dim size As Int64
+            size = ftp2.GetSizeByName("landarex_update.dat")
 
-            If test < 0 Then
+            If size < 0 Then
                 MsgBox("No new updates for the grabupdate are posted")
                 ftp2.Disconnect()
                 get_grabupdate = False
